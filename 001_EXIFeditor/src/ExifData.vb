@@ -1,0 +1,2 @@
+Partial Class ExifData
+End Class

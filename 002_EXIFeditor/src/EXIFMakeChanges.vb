@@ -1,0 +1,83 @@
+Imports System.Drawing
+Imports System.Drawing.Imaging
+Imports ExifReader
+Imports EXIFeditor.EXIFeditor
+
+Module EXIFMakeChanges
+
+    Public Function ZapsatZmeny(ByRef bmp As Bitmap) As String
+        Dim ExifNazvy As New ArrayList
+        ExifNazvy = ExifReader.ExifReader.GetEXIFnames("")
+        Dim vysledek As String = ""
+        Dim Zmena As PopisZmen
+
+        For Each Zmena In SeznamZmenCMD
+            If Zmena.StaraHodnota = String.Empty Then
+                'Nový tag
+                vysledek = AddNewTag(bmp, Zmena, ExifNazvy)
+            End If
+
+            If Zmena.NovaHodnota = String.Empty Then
+                'Delete tag
+                vysledek = DelTag(bmp, Zmena, ExifNazvy)
+            End If
+
+            If Zmena.NovaHodnota <> String.Empty And Zmena.StaraHodnota <> String.Empty Then
+                'Modify existing tag
+                vysledek = ModifyTag(bmp, Zmena, ExifNazvy)
+            End If
+        Next
+        Return vysledek
+    End Function
+
+    Public Function DelTag(ByRef bmp As Bitmap, ByVal z As PopisZmen, ByVal ExifNazvy As ArrayList) As String
+        Dim pTagBlock As Integer = z.Tag
+
+        DelTag = ""
+        Try
+            ExifReader.ExifReader.EXIFRemoveTag(bmp, pTagBlock)
+            DelTag = "OK"
+        Catch Err As Exception
+            DelTag = Err.Message
+        End Try
+    End Function
+
+    Public Function ModifyTag(ByRef bmp As Bitmap, ByVal z As PopisZmen, ByVal ExifNazvy As ArrayList) As String
+        Dim pTagBlock As Integer = z.Tag
+        Dim ptfTagType As ExifReader.ExifReader.TagTypes
+        Dim value As String = OpenAdvancedFeatures.ProcessValue(bmp, z)
+        Dim arrTemp() As String
+
+        'Hodnota
+        ptfTagType = z.Type
+
+        ModifyTag = ""
+        Try
+            'Zápis nové hodnoty podle typu
+            Select Case ptfTagType
+                Case ExifReader.ExifReader.TagTypes.String, _
+                     ExifReader.ExifReader.TagTypes.Custom
+                    ExifReader.ExifReader.EXIFwrite(bmp, pTagBlock, value)
+                Case ExifReader.ExifReader.TagTypes.UInt16
+                    ExifReader.ExifReader.EXIFwrite(bmp, pTagBlock, CType(value, Int16))
+                Case ExifReader.ExifReader.TagTypes.UInt32, _
+                     ExifReader.ExifReader.TagTypes.Int
+                    ExifReader.ExifReader.EXIFwrite(bmp, pTagBlock, CType(value, Int32))
+                Case ExifReader.ExifReader.TagTypes.Unsigned, _
+                     ExifReader.ExifReader.TagTypes.UnsignedFloat
+                    If value.IndexOf("/") = -1 Then
+                        ModifyTag = Msg(15)
+                    Else
+                        arrTemp = value.Split("/")
+                        ExifReader.ExifReader.EXIFwrite(bmp, pTagBlock, CType(arrTemp(0), Integer), CType(arrTemp(1), Integer))
+                    End If
+            End Select
+
+            ModifyTag = "OK"
+
+        Catch Err As Exception
+            ModifyTag = Err.Message
+            Exit Function
+        End Try
+    End Function
+End Module
