@@ -138,8 +138,8 @@ Public Class About
             arLocal(3) = My.Application.Info.Version.Build
 
             ' Remote parts fill the slots in the order they appear, and missing parts stay 0, so
-            ' "2.1" compares as 2.1.0.0. A fifth or non-numeric part throws, and the result stays
-            ' True.
+            ' "2.1" compares as 2.1.0.0; an equal version is not newer. A fifth or non-numeric part
+            ' throws, and the result stays True.
             For Each i As String In ver.Split(".")
                 arRemote(j) = CInt(i)
                 j += 1
@@ -151,7 +151,7 @@ Public Class About
             If arLocal(1) < arRemote(1) Then Return True
             If arLocal(2) > arRemote(2) Then Return False
             If arLocal(2) < arRemote(2) Then Return True
-            If arLocal(3) > arRemote(3) Then Return False
+            Return arLocal(3) < arRemote(3)
 
         Catch ex As Exception
             sb.Text = ex.Message

@@ -703,6 +703,21 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
+    ''' Adds a tag that the photo lacks: NewExifTag offers the standard's tags without undefined
+    ''' types and without those the photo has, and its value is queued as an addition.
+    ''' </summary>
+    Private Sub FsButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If filelist.SelectedItem Is Nothing Then Exit Sub
+        Dim net As New NewExifTag
+        With net
+            .FlatComboBox1.Items.AddRange(OdstranExistujici(OdstranUndefined(ExifReader.ExifReader.GetEXIFnames(""))).ToArray)
+            If .ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+            funkce.SeznamZmen.Add(New PopisZmen(.EXIFSelectedTag, IdToName(.EXIFSelectedTag), .EXIFType, "", .EXIFValue))
+        End With
+        Zmeny()
+    End Sub
+
+    ''' <summary>
     ''' Drops entries of type 7 (ETundefined) and of type 0, which has no EXIFtype name.
     ''' </summary>
     Private Function OdstranUndefined(ByVal ArrList As ArrayList) As ArrayList
@@ -765,6 +780,14 @@ Partial Public Class Form1
 
         Next
         Return ZmenySeznam
+    End Function
+    ''' <summary>
+    ''' Adds the tag through ModifyTag, which writes it by its type and adds it when the bitmap
+    ''' lacks it.
+    ''' </summary>
+    Private Function AddNewTag(ByRef bmp As Bitmap, ByVal z As PopisZmen, ByVal ExifNazvy As ArrayList) As Log
+        AddNewTag = ModifyTag(bmp, z, ExifNazvy)
+        AddNewTag.operace = String.Format(funkce.Msg.Item(32), ExifReader.ExifReader.IdToName(z.Tag, ExifNazvy, False), z.Tag, z.NovaHodnota)
     End Function
     Private Function DelTag(ByRef bmp As Bitmap, ByVal z As PopisZmen, ByVal ExifNazvy As ArrayList) As Log
         Dim ID As Integer = z.Tag

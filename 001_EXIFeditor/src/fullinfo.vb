@@ -6,9 +6,9 @@ Public Class fullinfo
 
     Private Sub ListView1_ItemActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.ItemActivate
         Dim item As ListViewItem = ListView1.SelectedItems(0)
-        ' The first column holds the numeric tag ID, which is matched against the EXIFtag of the
-        ' main window's combo box entries.
-        Dim SelctedTag As Integer = CInt(item.SubItems(0).Text)
+        ' The second column holds the decimal tag ID (the first its hex text), which is matched
+        ' against the EXIFtag of the main window's combo box entries.
+        Dim SelctedTag As Integer = CInt(item.SubItems(1).Text)
         Dim List_item As ListViewItem
         For Each List_item In basicWindow.ComboBox1.Items
             Dim pom As ListBoxItem_ext = DirectCast(List_item, ListBoxItem_ext)
@@ -123,11 +123,11 @@ Public Class fullinfo
 
                     For Each item As ListViewItem In ListView1.Items
                         .WriteStartElement("Tag")
-                        ' item.Text is the same text as SubItems(0), the tag ID.
+                        ' item.Text is the same text as SubItems(0), the hex tag ID.
                         .WriteAttributeString("ID", item.Text)
-                        .WriteAttributeString("Type", item.SubItems(1).Text)
+                        .WriteAttributeString("Type", item.SubItems(3).Text)
                         .WriteAttributeString("Name", item.SubItems(2).Text)
-                        .WriteAttributeString("Value", item.SubItems(3).Text)
+                        .WriteAttributeString("Value", item.SubItems(4).Text)
                         .WriteEndElement()
                     Next
                     .WriteEndElement()

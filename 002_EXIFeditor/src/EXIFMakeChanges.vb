@@ -30,6 +30,11 @@ Module EXIFMakeChanges
         Return vysledek
     End Function
 
+    Public Function AddNewTag(ByRef bmp As Bitmap, ByVal z As PopisZmen, ByVal ExifNazvy As ArrayList) As String
+        'ModifyTag zapise tag podle typu a prida ho, pokud chybi
+        Return ModifyTag(bmp, z, ExifNazvy)
+    End Function
+
     Public Function DelTag(ByRef bmp As Bitmap, ByVal z As PopisZmen, ByVal ExifNazvy As ArrayList) As String
         Dim pTagBlock As Integer = z.Tag
 
