@@ -334,9 +334,9 @@ Partial Public Class Form1
         Dim pictureFileStream As IO.Stream = New FileStream(s, FileMode.Open, FileAccess.Read, FileShare.Read)
         ' bm is reused when already set. Callers that need the file re-read dispose and clear bm
         ' first. FsButton6_Click does not, so the list reflects its in-memory removal.
+        ' It is loaded from the file name: GDI+ under Mono reads no EXIF tags from a stream.
         If bm Is Nothing Then
-            bm = _
-             CType(Image.FromStream(pictureFileStream), Bitmap)
+            bm = New Bitmap(s)
         End If
         Me.EXIFdata = t.GetAllEXIFdata(bm)
         ' The embedded thumbnail is preferred; when there is none, the full bitmap serves as the

@@ -1,0 +1,47 @@
+Imports System.Diagnostics
+Imports System.IO
+
+Public Class StartTests
+    <Fact>
+    Public Sub EditorStartsWithItsWindowAndMessages()
+        ' The program's own entry point runs the Form1 default instance; once it shows, it is read
+        ' and closed.
+        Dim t As New Timer With {.Interval = 100}
+        Dim chyba As Exception = Nothing
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               Dim okno As Form1 = Application.OpenForms.OfType(Of Form1).Single
+                               Try
+                                   Assert.Same(Global.EXIFeditor.My.MyProject.Forms.Form1, okno)
+                                   Assert.Equal("EXIFeditor", okno.Text)
+                                   Assert.Equal("About EXIFeditor", okno.ToolTip1.GetToolTip(okno.FsButton1))
+                                   For Each c As Control In okno.Controls
+                                       Assert.True(okno.ClientRectangle.Contains(c.Bounds) AndAlso c.Width > 0, c.Name)
+                                   Next
+                                   For Each b As Button In okno.Controls.OfType(Of Button).Concat(okno.Panel1.Controls.OfType(Of Button))
+                                       Assert.True(b.Text <> "", b.Name)
+                                   Next
+                               Catch ex As Exception
+                                   chyba = ex
+                               End Try
+                               okno.Close()
+                           End Sub
+        t.Start()
+        GetType(Form1).Assembly.EntryPoint.Invoke(Nothing, Nothing)
+        If chyba IsNot Nothing Then Throw chyba
+    End Sub
+
+    Private Function EEcmd(ByVal ParamArray args() As String) As String
+        Dim p As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "EEcmd.exe") & """ " & String.Join(" ", args.Select(Function(a) """" & a & """"))) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim vystup As String = p.StandardOutput.ReadToEnd
+        p.WaitForExit()
+        Return vystup
+    End Function
+
+    <Fact>
+    Public Sub EEcmdHelpsAndReportsAMissingListFile()
+        Assert.StartsWith("EECMD - COMMAND-LINE UTILITY", EEcmd())
+        Assert.Contains("EEcmd usage:", EEcmd("only-one-argument"))
+        Assert.Contains("The SOAP file 'missing.soap' was not found.", EEcmd("missing.soap", "photo.jpg"))
+    End Sub
+End Class
