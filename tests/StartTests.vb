@@ -1,6 +1,3 @@
-Imports System.Diagnostics
-Imports System.IO
-
 Public Class StartTests
     <Fact>
     Public Sub EditorStartsWithItsWindowAndMessages()
@@ -31,17 +28,10 @@ Public Class StartTests
         If chyba IsNot Nothing Then Throw chyba
     End Sub
 
-    Private Function EEcmd(ByVal ParamArray args() As String) As String
-        Dim p As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "EEcmd.exe") & """ " & String.Join(" ", args.Select(Function(a) """" & a & """"))) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim vystup As String = p.StandardOutput.ReadToEnd
-        p.WaitForExit()
-        Return vystup
-    End Function
-
     <Fact>
     Public Sub EEcmdHelpsAndReportsAMissingListFile()
-        Assert.StartsWith("EECMD - COMMAND-LINE UTILITY", EEcmd())
-        Assert.Contains("EEcmd usage:", EEcmd("only-one-argument"))
-        Assert.Contains("The SOAP file 'missing.soap' was not found.", EEcmd("missing.soap", "photo.jpg"))
+        Assert.StartsWith("EECMD - COMMAND-LINE UTILITY", EEcmd(Nothing))
+        Assert.Contains("EEcmd usage:", EEcmd(Nothing, "only-one-argument"))
+        Assert.Contains("The SOAP file 'missing.soap' was not found.", EEcmd(Nothing, "missing.soap", "photo.jpg"))
     End Sub
 End Class
