@@ -17,12 +17,16 @@ Public Module Ui
                                    If videne.Contains(f) OrElse Not f.Visible OrElse i >= answers.Length Then Continue For
                                    videne.Add(f)
                                    i += 1
-                                   Try
-                                       answers(i - 1)(f)
-                                   Catch ex As Exception
-                                       chyba = If(chyba, ex)
-                                       f.Close()
-                                   End Try
+                                   ' Posted, so that a dialog that the answer opens is answered too.
+                                   Dim odpoved As Action(Of Form) = answers(i - 1)
+                                   f.BeginInvoke(Sub()
+                                                     Try
+                                                         odpoved(f)
+                                                     Catch ex As Exception
+                                                         chyba = If(chyba, ex)
+                                                         f.Close()
+                                                     End Try
+                                                 End Sub)
                                Next
                            End Sub
         t.Start()
@@ -73,8 +77,10 @@ Public Module Ui
         Dim p As Process = Process.Start(New ProcessStartInfo(If(answer Is Nothing, "sh", "script"), If(answer Is Nothing, "-c """ & prikaz & """", "-qec """ & prikaz & """ /dev/null")) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardInput = True})
         Dim vystup As New Text.StringBuilder
         If answer IsNot Nothing Then
-            Do Until vystup.ToString.Contains("[Y/N]?")
-                vystup.Append(ChrW(p.StandardOutput.Read()))
+            Dim znak As Integer = 0
+            Do Until vystup.ToString.EndsWith("[Y/N]?") OrElse znak < 0
+                znak = p.StandardOutput.Read()
+                vystup.Append(ChrW(Math.Max(znak, 0)))
             Loop
             Threading.Thread.Sleep(300)
             p.StandardInput.Write(answer)
