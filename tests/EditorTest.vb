@@ -33,6 +33,8 @@ Public MustInherit Class EditorTest
 
     Public Sub Dispose() Implements IDisposable.Dispose
         funkce.SeznamZmen.Clear()
+        Module1.InfoWindow = Nothing
+        Module1.AboutWindow = Nothing
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             f.Dispose()
         Next

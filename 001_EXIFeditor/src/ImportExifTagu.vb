@@ -28,7 +28,7 @@ Public Class ImportExifTagu
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         DataGridView1.EndEdit()
-        For Each r As ExifData.ExifTagsRow In Tagy.Select("selected")
+        For Each r As ExifData.ExifTagsRow In Tagy.Select("selected = true")
             SelectedTags.Add(New ExifReader.ExifReader.EXIFzaznam(CInt(r.ID), r.name, CShort(r.type), r.value))
         Next
     End Sub
