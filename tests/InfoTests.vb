@@ -1,4 +1,6 @@
+Imports System.Diagnostics
 Imports System.IO
+Imports System.Threading
 Imports System.Xml.Linq
 
 Public Class InfoTests
@@ -32,6 +34,15 @@ Public Class InfoTests
         Dim hlavicka As String = String.Concat(w.ListView1.Columns.Cast(Of ColumnHeader).Select(Function(c) c.Text & vbTab)) & vbNewLine
         Assert.Equal(hlavicka & String.Join(vbTab, Radek(radky("ExposureTime"))) & vbTab & vbNewLine, Clipboard.GetText)
         Assert.Equal("Copied to the clipboard.", Editor.StatusBarPanel1.Text)
+        ' The camera button opens the address built from the setting; here the address is a
+        ' program in the test's folder that leaves a mark.
+        Dim kamera As String = Path.Combine(Dir, "TestCam+Model+X+100")
+        File.WriteAllText(kamera, "#!/bin/sh" & vbLf & "touch ""$0.opened""" & vbLf)
+        Process.Start("chmod", "+x """ & kamera & """").WaitForExit()
+        Global.EXIFeditor.My.MySettings.Default("URL_Info_about_camera") = Path.Combine(Dir, "{0}")
+        w.ToolStripButton3.PerformClick()
+        Global.EXIFeditor.My.MySettings.Default.Reload()
+        Assert.True(SpinWait.SpinUntil(Function() File.Exists(kamera & ".opened"), 5000))
         Editor.infobutton.PerformClick()
         Assert.False(w.Visible)
     End Sub

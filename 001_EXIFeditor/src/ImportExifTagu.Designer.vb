@@ -17,6 +17,7 @@ Partial Class ImportExifTagu
         Me.ComboBox1.Size = New System.Drawing.Size(440, 21)
         Me.DataGridView1.AllowUserToAddRows = False
         Me.DataGridView1.AllowUserToDeleteRows = False
+        Me.DataGridView1.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.DataGridView1.Location = New System.Drawing.Point(8, 38)
         Me.DataGridView1.Size = New System.Drawing.Size(552, 300)
         Me.OK_Button.DialogResult = System.Windows.Forms.DialogResult.OK
