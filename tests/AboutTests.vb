@@ -10,30 +10,28 @@ Public Class AboutTests
     ''' request with the version; the server is stopped afterwards.
     ''' </summary>
     Private Sub Serve(ByVal verze As String, ByVal akce As Action)
-        Dim volny As New TcpListener(IPAddress.Loopback, 0)
-        volny.Start()
-        Dim adresa As String = "http://127.0.0.1:" & CType(volny.LocalEndpoint, IPEndPoint).Port & "/"
-        volny.Stop()
-        Dim server As New HttpListener
-        server.Prefixes.Add(adresa)
+        Dim server As New TcpListener(IPAddress.Loopback, 0)
         server.Start()
         Dim vlakno As New Thread(Sub()
                                      Try
                                          Do
-                                             Dim c As HttpListenerContext = server.GetContext()
-                                             Dim telo As Byte() = System.Text.Encoding.ASCII.GetBytes(verze)
-                                             c.Response.OutputStream.Write(telo, 0, telo.Length)
-                                             c.Response.Close()
+                                             Using c As TcpClient = server.AcceptTcpClient(), s As NetworkStream = c.GetStream()
+                                                 Dim pozadavek As New IO.StreamReader(s)
+                                                 Do Until pozadavek.ReadLine() = ""
+                                                 Loop
+                                                 Dim odpoved As Byte() = System.Text.Encoding.ASCII.GetBytes("HTTP/1.0 200 OK" & vbCrLf & "Content-Length: " & verze.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf & verze)
+                                                 s.Write(odpoved, 0, odpoved.Length)
+                                             End Using
                                          Loop
                                      Catch ex As Exception
                                      End Try
                                  End Sub) With {.IsBackground = True}
         vlakno.Start()
-        Global.EXIFeditor.My.MySettings.Default("NewVersionURL") = adresa & "version?product={0}"
+        Global.EXIFeditor.My.MySettings.Default("NewVersionURL") = "http://127.0.0.1:" & CType(server.LocalEndpoint, IPEndPoint).Port & "/version?product={0}"
         Try
             akce()
         Finally
-            server.Close()
+            server.Stop()
         End Try
     End Sub
 
@@ -50,22 +48,40 @@ Public Class AboutTests
         Assert.True(o.IsDisposed)
     End Sub
 
+    ''' <summary>
+    ''' Mono's WebClient leaves a 100-second timeout timer behind each request, and Mono can hang
+    ''' unloading the tests' AppDomain while its timer thread still sorts timers; the requests of
+    ''' this test are over, so their timers are ended here.
+    ''' </summary>
+    Private Shared Sub EndRequestTimers()
+        Dim planovac As Type = GetType(Timer).GetNestedType("Scheduler", Reflection.BindingFlags.NonPublic)
+        Dim instance As Object = planovac?.GetField("instance", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)?.GetValue(Nothing)
+        If instance Is Nothing Then Return
+        For Each t As Timer In CType(planovac.GetField("list", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(instance), IEnumerable).Cast(Of Timer).ToList
+            t.Dispose()
+        Next
+    End Sub
+
     <Fact>
     Public Sub CheckReadsTheServedVersionAndAsksForAProxyWhenItCannot()
         Editor.FsButton1.PerformClick()
         Dim o As About = Module1.AboutWindow
-        Serve("9.0.0.0", Sub() o.FsButton1.PerformClick())
-        Assert.Equal({"9.0.0.0", "A newer version is available.", "Newer version found"}, {o.Label4.Text, o.sb.Text, o.FsButton1.Text})
-        Editor.FsButton1.PerformClick()
-        Editor.FsButton1.PerformClick()
-        o = Module1.AboutWindow
-        Serve("1.0.0.0", Sub() o.FsButton1.PerformClick())
-        Assert.Equal({"1.0.0.0", "This is the latest version."}, {o.Label4.Text, o.sb.Text})
-        ' The server is stopped now, so the check fails, asks for proxy credentials, and is cancelled.
-        Drive(Sub() o.FsButton1.PerformClick(), Sub(f) CType(f, ProxyLogin).Cancel_Button.PerformClick())
-        Assert.StartsWith("The latest version could not be read." & vbNewLine & "(", o.sb.Text)
-        Assert.Equal("---", o.Label4.Text)
-        Global.EXIFeditor.My.MySettings.Default.Reload()
+        Try
+            Serve("9.0.0.0", Sub() o.FsButton1.PerformClick())
+            Assert.Equal({"9.0.0.0", "A newer version is available.", "Newer version found"}, {o.Label4.Text, o.sb.Text, o.FsButton1.Text})
+            Editor.FsButton1.PerformClick()
+            Editor.FsButton1.PerformClick()
+            o = Module1.AboutWindow
+            Serve("1.0.0.0", Sub() o.FsButton1.PerformClick())
+            Assert.Equal({"1.0.0.0", "This is the latest version."}, {o.Label4.Text, o.sb.Text})
+            ' The server is stopped now, so the check fails, asks for proxy credentials, and is cancelled.
+            Drive(Sub() o.FsButton1.PerformClick(), Sub(f) CType(f, ProxyLogin).Cancel_Button.PerformClick())
+            Assert.StartsWith("The latest version could not be read." & vbNewLine & "(", o.sb.Text)
+            Assert.Equal("---", o.Label4.Text)
+        Finally
+            Global.EXIFeditor.My.MySettings.Default.Reload()
+            EndRequestTimers()
+        End Try
     End Sub
 
     <Fact>

@@ -26,10 +26,9 @@ Public MustInherit Class EditorTest
     End Function
 
     ''' <summary>Selects the named tag in the main window's tag list.</summary>
-    Protected Function SelectTag(ByVal name As String) As ListBoxItem_ext
+    Protected Sub SelectTag(ByVal name As String)
         Editor.ComboBox1.SelectedItem = Editor.ComboBox1.Items.Cast(Of ListBoxItem_ext).First(Function(t) t.Text = name)
-        Return CType(Editor.ComboBox1.SelectedItem, ListBoxItem_ext)
-    End Function
+    End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         funkce.SeznamZmen.Clear()

@@ -25,6 +25,7 @@ Public Class StartTests
                            End Sub
         t.Start()
         GetType(Form1).Assembly.EntryPoint.Invoke(Nothing, Nothing)
+        t.Dispose()
         If chyba IsNot Nothing Then Throw chyba
     End Sub
 
