@@ -18,6 +18,12 @@ Public Class StartTests
                                    For Each b As Button In okno.Controls.OfType(Of Button).Concat(okno.Panel1.Controls.OfType(Of Button))
                                        Assert.True(b.Text <> "", b.Name)
                                    Next
+                                   ' With no photo and an empty queue, the buttons that need them are off.
+                                   Assert.False(okno.GlassButton4.Visible)
+                                   For Each b As Button In {okno.GlassButton2, okno.GlassButton3, okno.GlassButton5, okno.nahledButton, okno.infobutton, okno.ExportButton, okno.FsButton2, okno.FsButton5, okno.FsButton6, okno.FsButton8, okno.FsButton9}
+                                       Assert.False(b.Enabled, b.Name)
+                                   Next
+                                   okno.GlassButton5.PerformClick()
                                Catch ex As Exception
                                    chyba = ex
                                End Try
