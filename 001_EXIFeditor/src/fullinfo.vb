@@ -96,12 +96,12 @@ Public Class fullinfo
                 radka = radka.Replace("{homepage}", My.Settings.Homepage)
                 For Each item As ListViewItem In ListView1.Items
                     HTMLdata = HTMLdata & "<tr>" & vbNewLine
-                    ' Only the first four columns are exported, each HTML-encoded so that tag text
-                    ' cannot break the table markup.
+                    ' The hex ID, type, name and value are exported, as in the XML export, each
+                    ' HTML-encoded so that tag text cannot break the table markup.
                     HTMLdata = HTMLdata & String.Format("  <td height=""25%""><b>{0}</b></td>", System.Net.WebUtility.HtmlEncode(item.SubItems(0).Text)) & vbNewLine
-                    HTMLdata = HTMLdata & String.Format("  <td height=""25%""><b>{0}</b></td>", System.Net.WebUtility.HtmlEncode(item.SubItems(1).Text)) & vbNewLine
-                    HTMLdata = HTMLdata & String.Format("  <td height=""25%""><b>{0}</b></td>", System.Net.WebUtility.HtmlEncode(item.SubItems(2).Text)) & vbNewLine
                     HTMLdata = HTMLdata & String.Format("  <td height=""25%""><b>{0}</b></td>", System.Net.WebUtility.HtmlEncode(item.SubItems(3).Text)) & vbNewLine
+                    HTMLdata = HTMLdata & String.Format("  <td height=""25%""><b>{0}</b></td>", System.Net.WebUtility.HtmlEncode(item.SubItems(2).Text)) & vbNewLine
+                    HTMLdata = HTMLdata & String.Format("  <td height=""25%""><b>{0}</b></td>", System.Net.WebUtility.HtmlEncode(item.SubItems(4).Text)) & vbNewLine
                     HTMLdata = HTMLdata & "</tr>" & vbNewLine
                 Next
                 ' {data} is filled in before {date}, so a cell whose text contains {date} has it
