@@ -118,8 +118,8 @@ Public Class ApplyTests
               Sub(f) SaveAs(f, soap))
         Assert.Equal({272, 33437}, funkce.SeznamZmen.Cast(Of PopisZmen).Select(Function(z) z.Tag))
         Using s As FileStream = File.OpenRead(soap)
-            Assert.Equal(funkce.SeznamZmen.Cast(Of PopisZmen).Select(Function(z) z.Tag & z.StaraHodnota & z.NovaHodnota),
-                         CType(New SoapFormatter().Deserialize(s), ArrayList).Cast(Of PopisZmen).Select(Function(z) z.Tag & z.StaraHodnota & z.NovaHodnota))
+            Assert.Equal({"272ModelModel X 100", "33437FNumber28/10"},
+                         CType(New SoapFormatter().Deserialize(s), ArrayList).Cast(Of PopisZmen).Select(Function(z) z.Tag & z.Nazev & z.StaraHodnota & z.NovaHodnota))
         End Using
         Dim vystup As String = EEcmd(Nothing, soap, a)
         Assert.Contains("a.jpg" & vbTab & "changing:OK saving:OK  - OK", vystup)

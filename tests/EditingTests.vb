@@ -74,7 +74,7 @@ Public Class EditingTests
         Editor.FsButton6.PerformClick()
         Assert.DoesNotContain("Artist", TagNames)
         Dim z As PopisZmen = funkce.SeznamZmen.Cast(Of PopisZmen).Single
-        Assert.Equal({"315", "2", "Jane Doe", ""}, {CStr(z.Tag), CStr(z.Type), z.StaraHodnota, z.NovaHodnota})
+        Assert.Equal({"315", "Artist", "2", "Jane Doe", ""}, Popis(z))
     End Sub
 
     <Fact>

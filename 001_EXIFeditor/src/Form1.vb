@@ -924,11 +924,12 @@ Partial Public Class Form1
     Private Sub FsButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FsButton6.Click
         If Me.ComboBox1.SelectedItem Is Nothing Then Exit Sub  'pokud neni nic vybrano
         Try
-            ' Old value, tag and type are read before NacteniDat, which clears and refills
+            ' Old value, tag, type and name are read before NacteniDat, which clears and refills
             ' ComboBox1.
             Dim oldvalue As String = CType((Me.ComboBox1.SelectedItem), ListBoxItem_ext).EXIFHodnota
             Dim tag As Integer = CType((Me.ComboBox1.SelectedItem), ListBoxItem_ext).EXIFtag
             Dim typ As Short = CType((Me.ComboBox1.SelectedItem), ListBoxItem_ext).EXIFtyp
+            Dim nazev As String = CType((Me.ComboBox1.SelectedItem), ListBoxItem_ext).Text
 
             ' The tag is removed from the in-memory bitmap only. Because bm stays set, the reload
             ' below lists the tags without it, while the file on disk is unchanged until the queue
@@ -938,7 +939,7 @@ Partial Public Class Form1
             'reload
             NacteniDat(CType(Me.filelist.SelectedItem, ComboboxItem_ex).Hodnota)
 
-            funkce.SeznamZmen.Add(New PopisZmen(tag, Me.ComboBox1.Text, typ, oldvalue, String.Empty))
+            funkce.SeznamZmen.Add(New PopisZmen(tag, nazev, typ, oldvalue, String.Empty))
 
         Catch ex As Exception
             StatusBar1.Panels.Item(0).Text = (ex.Message)
