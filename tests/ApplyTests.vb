@@ -144,6 +144,36 @@ Public Class ApplyTests
     End Sub
 
     <Fact>
+    Public Sub EEcmdStopsAtAListItCannotReadAndReportsWhatFailed()
+        Dim a As String = Photo("a.jpg")
+        Dim puvodni As Byte() = File.ReadAllBytes(a)
+        Dim soap As String = Path.Combine(Dir, "list.soap")
+        ' Neither a file that is no list nor a list of something other than changes touches a photo.
+        File.WriteAllText(soap, "not a list")
+        Assert.DoesNotContain("Processing", EEcmd(Nothing, soap, a))
+        Using cht As New Changes With {.SeznamZmenProp = New ArrayList From {New Point(1, 2)}}
+            cht.UlozitSeznam(soap)
+        End Using
+        Dim vystup As String = EEcmd(Nothing, soap, a)
+        Assert.Contains("'System.Drawing.Point'", vystup)
+        Assert.DoesNotContain("Processing", vystup)
+        Assert.Equal(puvodni, File.ReadAllBytes(a))
+        ' A failed change stays in the report when a later one succeeds.
+        Using cht As New Changes With {.SeznamZmenProp = New ArrayList From {New PopisZmen(33434, "ExposureTime", 5, "1/250", "60"), New PopisZmen(315, "Artist", 2, "Jane Doe", "John")}}
+            cht.UlozitSeznam(soap)
+        End Using
+        Assert.Contains("a.jpg" & vbTab & "changing:33434: A rational value is written as numerator/denominator; the tag was not changed. saving:OK  - OK", EEcmd(Nothing, soap, a))
+        ' A photo that cannot be overwritten is counted as an error.
+        Diagnostics.Process.Start("chattr", "+i """ & a & """").WaitForExit()
+        Try
+            vystup = EEcmd(Nothing, soap, a)
+        Finally
+            Diagnostics.Process.Start("chattr", "-i """ & a & """").WaitForExit()
+        End Try
+        Assert.Contains("OK:0, Errors:1, Total:1", vystup)
+    End Sub
+
+    <Fact>
     Public Sub EEcmdReportsTheResultOfEachKindOfChange()
         Dim zmeny As Type = Assembly.Load("EEcmd").GetType("EXIFeditor.EXIFMakeChanges")
         Dim names As ArrayList = ExifReader.ExifReader.GetEXIFnames("")

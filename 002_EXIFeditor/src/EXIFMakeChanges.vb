@@ -9,6 +9,7 @@ Module EXIFMakeChanges
         Dim ExifNazvy As New ArrayList
         ExifNazvy = ExifReader.ExifReader.GetEXIFnames("")
         Dim vysledek As String = ""
+        Dim chyby As String = ""
         Dim Zmena As PopisZmen
 
         For Each Zmena In SeznamZmenCMD
@@ -26,8 +27,11 @@ Module EXIFMakeChanges
                 'Modify existing tag
                 vysledek = ModifyTag(bmp, Zmena, ExifNazvy)
             End If
+
+            'a failed change is kept with its tag, so that a later one does not hide it
+            If vysledek <> "OK" Then chyby &= If(chyby = "", "", " | ") & Zmena.Tag & ": " & vysledek
         Next
-        Return vysledek
+        Return If(chyby = "", vysledek, chyby)
     End Function
 
     Public Function AddNewTag(ByRef bmp As Bitmap, ByVal z As PopisZmen, ByVal ExifNazvy As ArrayList) As String
@@ -64,7 +68,7 @@ Module EXIFMakeChanges
                      ExifReader.ExifReader.TagTypes.Custom
                     ExifReader.ExifReader.EXIFwrite(bmp, pTagBlock, value)
                 Case ExifReader.ExifReader.TagTypes.UInt16
-                    ExifReader.ExifReader.EXIFwrite(bmp, pTagBlock, CType(value, Int16))
+                    ExifReader.ExifReader.EXIFwrite(bmp, pTagBlock, CType(value, Int32))
                 Case ExifReader.ExifReader.TagTypes.UInt32, _
                      ExifReader.ExifReader.TagTypes.Int
                     ExifReader.ExifReader.EXIFwrite(bmp, pTagBlock, CType(value, Int32))
@@ -72,6 +76,7 @@ Module EXIFMakeChanges
                      ExifReader.ExifReader.TagTypes.UnsignedFloat
                     If value.IndexOf("/") = -1 Then
                         ModifyTag = Msg(15)
+                        Exit Function
                     Else
                         arrTemp = value.Split("/")
                         ExifReader.ExifReader.EXIFwrite(bmp, pTagBlock, CType(arrTemp(0), Integer), CType(arrTemp(1), Integer))

@@ -38,6 +38,7 @@ Module Module1
         Dim response As ConsoleKeyInfo
 
         'startup init
+        funkce.MsgRead("")
         ok = 0
         chyby = 0
         total = 0
@@ -77,6 +78,7 @@ Module Module1
 
         'get SOAP list items
         SeznamZmenCMD = GetSoap()
+        If SeznamZmenCMD Is Nothing Then Exit Sub
 
         'list all files to process
         If isDir = True Then
@@ -100,12 +102,15 @@ Module Module1
             Try
                 bmp = New Bitmap(Soubor)
                 msg = "changing:" & EXIFMakeChanges.ZapsatZmeny(bmp) & " "
-                msg = msg & "saving:" & UlozitSoubor(bmp, Soubor) & " "
+                Dim ulozeni As String = UlozitSoubor(bmp, Soubor)
+                msg = msg & "saving:" & ulozeni & " "
+                If ulozeni <> "OK" Then Throw New IOException(ulozeni)
                 bmp = Nothing
                 System.Console.WriteLine(String.Format("{0}" & vbTab & msg & " - OK", Path.GetFileName(Soubor)))
                 ok += 1
             Catch ex As Exception
                 System.Console.WriteLine(String.Format("{0}" & vbTab & msg & " - error ({1})", Path.GetFileName(Soubor), ex.Message))
+                If bmp IsNot Nothing Then bmp.Dispose()
                 chyby += 1
             End Try
             msg = ""
@@ -119,7 +124,7 @@ Module Module1
     Private Function GetSoap() As ArrayList
 
         Dim soupscript As ArrayList = New ArrayList
-        Dim formatter As New SoapFormatter
+        Dim formatter As New SoapFormatter With {.Binder = New SeznamZmenBinder}
 
         Dim inf As Stream = Nothing
 
@@ -130,11 +135,28 @@ Module Module1
             inf.Close()
         Catch ex As Exception
             System.Console.WriteLine(ex.Message)
+            If inf IsNot Nothing Then inf.Close()
+            'an unreadable list is not applied
+            soupscript = Nothing
         End Try
 
         Return soupscript
 
     End Function
+
+    ''' <summary>
+    ''' Lets a change list name only the types that the editor saves in it, so that a list file
+    ''' cannot have any other type made.
+    ''' </summary>
+    Private Class SeznamZmenBinder
+        Inherits SerializationBinder
+        Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+            For Each t As Type In New Type() {GetType(ArrayList), GetType(Object()), GetType(Object), GetType(PopisZmen), GetType(String), GetType(Integer), GetType(Short)}
+                If t.FullName = typeName Then Return t
+            Next
+            Throw New SerializationException(String.Format("The SOAP file holds '{0}', which is not a part of a change list.", typeName))
+        End Function
+    End Class
 
     Private Function GetJPEGFiles() As ArrayList
 
@@ -172,6 +194,7 @@ Module Module1
 
         Catch ex As Exception
             msg = ex.Message
+            System.IO.File.Delete(tmpFilename)
         End Try
         Return msg
     End Function
