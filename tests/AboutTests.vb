@@ -97,8 +97,9 @@ Public Class AboutTests
             Assert.False(novejsi("2.0.0.0"))
             Assert.True(novejsi("2.1"))
             Assert.False(novejsi("2"))
+            ' A version that is not one is no newer version.
             o.sb.Text = ""
-            Assert.True(novejsi("2.x.0.0"))
+            Assert.False(novejsi("2.x.0.0"))
             Assert.NotEqual("", o.sb.Text)
         End Using
     End Sub

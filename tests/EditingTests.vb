@@ -111,11 +111,23 @@ Public Class EditingTests
                   d.GlassButton1.PerformClick()
               End Sub)
         Assert.Equal("<<$SAB;""Jane Doe"";""by "">>", Editor.TextBox2.Text)
+        ' The dialog reopens on the rule; text holding the rule's own marks stays whole in it.
+        Dim pripis As String = "by ""Al; 100%"" >> "
+        Drive(Sub() Editor.FsButton9.PerformClick(),
+              Sub(f)
+                  Dim d As OpenAdvancedFeatures = CType(f, OpenAdvancedFeatures)
+                  Assert.Equal("by ", d.TextBox1.Text)
+                  d.TextBox1.Text = pripis
+                  d.GlassButton1.PerformClick()
+              End Sub)
+        Using d As New OpenAdvancedFeatures With {.ExifTag = 315, .Hodnota = Editor.TextBox2.Text}
+            Assert.Equal({pripis, pripis & "Jane Doe"}, {d.TextBox1.Text, d.TextBox2.Text})
+        End Using
         Editor.GlassButton3.PerformClick()
         Using bm As New Bitmap(MakePhoto(Path.Combine(Dir, "b.jpg"), Text(315, "Bob")))
             Dim log As ArrayList = Invoke(Editor, "ZapsatZmeny", bm)
-            Assert.Equal("by Bob", ExifReader.ExifReader.EXIFread(bm, 315, ""))
-            Assert.Equal("Modify tag Artist (315) = by Bob", Field(log(0), "operace"))
+            Assert.Equal(pripis & "Bob", ExifReader.ExifReader.EXIFread(bm, 315, ""))
+            Assert.Equal("Modify tag Artist (315) = " & pripis & "Bob", Field(log(0), "operace"))
         End Using
     End Sub
 
@@ -173,6 +185,8 @@ Public Class EditingTests
             Assert.Equal("2021:07:09 11:13:15", hodnota(36867, "<<$DA;""x"";1y2M3d4h5m6s>>"))
             Assert.Equal("2019:03:03 03:03:03", hodnota(36867, "<<$DS;""x"";1y2M3d4h5m6s>>"))
             Assert.Equal("plain", hodnota(315, "plain"))
+            ' The photo has no DateTimeDigitized to shift: the rule fails rather than become the value.
+            Assert.ThrowsAny(Of Exception)(Function() hodnota(36868, "<<$DA;""x"";1y2M3d4h5m6s>>"))
         End Using
     End Sub
 

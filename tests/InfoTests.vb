@@ -45,6 +45,22 @@ Public Class InfoTests
         Assert.True(SpinWait.SpinUntil(Function() File.Exists(kamera & ".opened"), 5000))
         Editor.infobutton.PerformClick()
         Assert.False(w.Visible)
+        ' GPSVersionID's ID 0 has its hex text too.
+        Drop(MakePhoto(Path.Combine(Dir, "gps.jpg"), Tag(0, 1, 2, 2, 0, 0)))
+        Editor.filelist.SelectedIndex = 1
+        Assert.Equal({"0", "0", "GPSVersionID"}, Radek(Info().ListView1.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = "GPSVersionID")).Take(3))
+    End Sub
+
+    <Fact>
+    Public Sub InfoAndImportShortcutsWaitForAPhoto()
+        Invoke(Editor, "Form1_KeyUp", Editor, New KeyEventArgs(Keys.Control Or Keys.I))
+        Assert.Empty(Application.OpenForms.OfType(Of fullinfo))
+        Drive(Sub() Invoke(Editor, "Form1_KeyUp", Editor, New KeyEventArgs(Keys.Control Or Keys.E)),
+              Sub(f)
+                  CType(f, ExportImportDialog).RadioButton2.Checked = True
+                  CType(f, ExportImportDialog).OK_Button.PerformClick()
+              End Sub)
+        Assert.Empty(funkce.SeznamZmen)
     End Sub
 
     <Fact>
@@ -99,6 +115,13 @@ Public Class InfoTests
         Assert.Equal({a, b}, soubory.Select(Function(e) e.Attribute("filename").Value))
         Assert.Equal("OtherCam", soubory(1).Elements("Tag").Single(Function(e) e.Attribute("ID").Value = "271").Attribute("Value").Value)
         Assert.Equal("TestCam", soubory(0).Elements("Tag").Single(Function(e) e.Attribute("Name").Value = "Make").Attribute("Value").Value)
+        ' Cancelling the choice of photos writes no file.
+        Dim zadny As String = Path.Combine(Dir, "none.xml")
+        Drive(Sub() Editor.ExportButton.PerformClick(),
+              Sub(f) CType(f, ExportImportDialog).OK_Button.PerformClick(), Sub(f) SaveAs(f, zadny),
+              Sub(f) CType(f, ExportExif_soubory).Cancel_Button.PerformClick())
+        Assert.Equal("The export was cancelled.", Editor.StatusBar1.Panels(0).Text)
+        Assert.False(File.Exists(zadny))
     End Sub
 
     <Fact>

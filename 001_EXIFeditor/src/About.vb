@@ -92,17 +92,19 @@ Public Class About
             sb.Text = Funkce.Msg(42) & vbNewLine & "(" & Err & ")"
         End If
 
+        webClient.Dispose()
         Return OnlineVer
 
     End Function
 
     Private Sub FsButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FsButton1.Click
+        ' Once a newer version is found, further clicks do nothing.
+        If RezimAktualizace Then Return
         Label4.Text = "---"
         sb.Text = Funkce.Msg(46)
         ' Repaints the status text before the blocking download.
         My.Application.DoEvents()
 
-        ' Once a newer version is found, further clicks do nothing.
         If Not RezimAktualizace Then
             ver = CheckVersion()
             If ver = "" Then Return
@@ -126,7 +128,7 @@ Public Class About
 
     Private Function OnlineVerzeJeNovejsi() As Boolean
 
-        Dim ret As Boolean = True
+        Dim ret As Boolean = False
         Dim arLocal(3) As Integer
         Dim arRemote(3) As Integer
         Dim j As Integer = 0
@@ -134,12 +136,12 @@ Public Class About
         Try
             arLocal(0) = My.Application.Info.Version.Major
             arLocal(1) = My.Application.Info.Version.Minor
-            arLocal(2) = My.Application.Info.Version.Revision
-            arLocal(3) = My.Application.Info.Version.Build
+            arLocal(2) = My.Application.Info.Version.Build
+            arLocal(3) = My.Application.Info.Version.Revision
 
             ' Remote parts fill the slots in the order they appear, and missing parts stay 0, so
             ' "2.1" compares as 2.1.0.0; an equal version is not newer. A fifth or non-numeric part
-            ' throws, and the result stays True.
+            ' throws, and the result stays False.
             For Each i As String In ver.Split(".")
                 arRemote(j) = CInt(i)
                 j += 1

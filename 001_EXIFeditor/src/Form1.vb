@@ -283,6 +283,7 @@ Partial Public Class Form1
         Catch ex As Exception
             UlozitSoubor.ikona = log_ikona.Chyba
             UlozitSoubor.vysledek = ex.Message
+            IO.File.Delete(tlogos)
         End Try
     End Function
     Private Function GetEncoderInfo(ByVal mimeType As String) As ImageCodecInfo
@@ -350,7 +351,7 @@ Partial Public Class Form1
             Me.ComboBox1.Items.Add(New ListBoxItem_ext(o.Nazev, o.Tag, o.Value, o.Typ))
         Next
         Me.ComboBox1.Sorted = True
-        Cursor.Current = Cursors.WaitCursor
+        Cursor.Current = Cursors.Default
         Me.ComboBox1.Focus()
 
         Me.infobutton.Enabled = True
@@ -389,7 +390,7 @@ Partial Public Class Form1
             Dim hodnoty As ExifData.EXIFsubtagyDataTable = funkce.GetValueTable
             udaj = ExifReader.ExifReader.EXIFread(bm, 271, "")   'maker
             udaj = udaj & " " & ExifReader.ExifReader.EXIFread(bm, 272, "")
-            udaj.Trim()
+            udaj = udaj.Trim()
             Dim fw As fullinfo = InfoWindow
             With fw
 
@@ -423,7 +424,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' The digit count is estimated from log16 and CInt rounds, so one extra zero digit can appear;
     ''' TrimStart removes it. Example: 4095 gives 3.99996, rounded to 4, digits "0FFF", result
-    ''' "FFF". For 0 or a negative value Math.Log gives -Infinity or NaN and CInt throws.
+    ''' "FFF". 0, such as the ID of GPSVersionID, has no logarithm and is "0" outright.
     ''' </summary>
     Private Function Dec2Hex(ByVal DecNum As Integer) As String
         Dim i As Integer
@@ -434,6 +435,7 @@ Partial Public Class Form1
         Dim temp(,) As String
         Dim temp1 As String
 
+        If DecNum = 0 Then Return "0"
         spaces = CInt(Math.Log(DecNum) / Math.Log(16) + 1)
         ReDim temp(spaces, 2)
         temp(0, 1) = DecNum
@@ -523,7 +525,7 @@ Partial Public Class Form1
     ''' entry.
     ''' </summary>
     Private Sub Export2XML(ByVal fn As String)
-        Dim xmlw As New XmlTextWriter(fn, System.Text.Encoding.Default)
+        Dim xmlw As XmlTextWriter = Nothing
 
         Dim EIF_soubory As New ExportExif_soubory
         Dim exportFromAllFiles As Boolean = False
@@ -535,6 +537,8 @@ Partial Public Class Form1
             End If
             exportFromAllFiles = EIF_soubory.RadioButton1.Checked
             EIF_soubory = Nothing
+            ' The file is written only once the scope is chosen, so a cancel leaves it as it was.
+            xmlw = New XmlTextWriter(fn, System.Text.Encoding.Default)
 
             With xmlw
 
@@ -560,6 +564,7 @@ Partial Public Class Form1
 
         Catch ex As Exception
             StatusBar1.Panels.Item(0).Text = (ex.Message)
+            If xmlw IsNot Nothing Then xmlw.Close()
         End Try
     End Sub
     ''' <summary>
@@ -655,7 +660,7 @@ Partial Public Class Form1
             Case Keys.E
                 EIDialog()
             Case Keys.I
-                InfoView()
+                If filelist.SelectedItem IsNot Nothing Then InfoView()
             Case Keys.N
                 VelkyNahled()
             Case Keys.O
@@ -667,7 +672,7 @@ Partial Public Class Form1
             Case Keys.X
                 ClearFileList()
             Case Keys.D
-                If FsButton8.Visible Then
+                If FsButton8.Enabled Then
                     EditaceDatumu()
                 End If
             Case Keys.A
@@ -821,9 +826,8 @@ Partial Public Class Form1
                 Case ExifReader.ExifReader.TagTypes.UndefinedOne, ExifReader.ExifReader.TagTypes.String
                     ExifReader.ExifReader.EXIFwrite(bmp, ID, CStr(nahradni_hodnota))
                 Case ExifReader.ExifReader.TagTypes.Short
-                    ' Non-numeric text makes CShort or CInt throw, which is logged as an error for
-                    ' this tag.
-                    ExifReader.ExifReader.EXIFwrite(bmp, ID, CShort(nahradni_hodnota))
+                    ' Non-numeric text makes CInt throw, which is logged as an error for this tag.
+                    ExifReader.ExifReader.EXIFwrite(bmp, ID, CInt(nahradni_hodnota))
                 Case ExifReader.ExifReader.TagTypes.ULong, ExifReader.ExifReader.TagTypes.SLong
                     ExifReader.ExifReader.EXIFwrite(bmp, ID, CInt(nahradni_hodnota))
                 Case ExifReader.ExifReader.TagTypes.URational, ExifReader.ExifReader.TagTypes.SRational
@@ -1110,6 +1114,7 @@ Partial Public Class Form1
         Dim Soubory As New ArrayList
         Dim SouboryVybrane As New ArrayList
         Dim e As ExifReader.ExifReader.EXIFzaznam
+        If filelist.SelectedItem Is Nothing Then Exit Sub
 
         For Each p As ComboboxItem_ex In filelist.Items
             Soubory.Add(p.Hodnota)
@@ -1194,9 +1199,12 @@ Partial Public Class Form1
                 Dim nolog As Log
                 nolog = UlozitSoubor(bmp, i.Hodnota, FDO)
                 node.Nodes.Add(New TreeNode((nolog.operace) & ", " & (nolog.vysledek), nolog.ikona, nolog.ikona))
+                ' A save that failed before it released the bitmap leaves it to be disposed here.
+                If bmp IsNot Nothing Then bmp.Dispose()
                 bmp = Nothing
             Catch ex As Exception
                 node.Nodes.Add(funkce.Msg.Item(31))
+                If bmp IsNot Nothing Then bmp.Dispose()
             End Try
             node.Expand()
             node = Nothing

@@ -85,10 +85,15 @@ Public Class NewExifTag
     End Sub
     Private Sub SetValidation()
         'kontrola spravneho zadani
+        ' Each check starts afresh, so an error left by an earlier value or tag does not stay.
+        err.SetError(TextBox1, Nothing)
         Select Case TextBox3.Text
             ' Type codes not listed here get no check of their own.
             Case "1", "3", "4", "9"
-                If Not IsNumeric(TextBox1.Text) Then
+                ' One whole number within the type's range, as EXIFTypeToString describes it.
+                Dim cislo As Long
+                Dim nejvic As Long = If(TextBox3.Text = "1", 255, If(TextBox3.Text = "3", 65535, If(TextBox3.Text = "4", UInteger.MaxValue, Integer.MaxValue)))
+                If Not Long.TryParse(TextBox1.Text, cislo) OrElse cislo > nejvic OrElse cislo < If(TextBox3.Text = "9", Integer.MinValue, 0) Then
                     err.SetError(TextBox1, Msg(19))
                     StatusBar1.Panels(0).Text = Msg(19)
                 End If
@@ -121,8 +126,7 @@ Public Class NewExifTag
                     StatusBar1.Panels(0).Text = Msg(21)
                 End If
         End Select
-        ' The error provider is the only record of validity, and SetValidation never clears it;
-        ' only entering TextBox1 does, so a stale error keeps OK blocked.
+        ' The error provider is the only record of validity.
         spravne_zadani = err.GetError(TextBox1) = ""
 
     End Sub

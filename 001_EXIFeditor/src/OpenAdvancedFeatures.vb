@@ -47,8 +47,8 @@ Partial Public Class OpenAdvancedFeatures
                             e = value.IndexOf(">>")
                             'extrakce dat
                             txt = value.Substring(s, e - s).Split(";")
-                            textHodnota = txt(1).Trim(""""c)
-                            TextBox1.Text = txt(2).Trim(""""c)
+                            textHodnota = PoleZpet(txt(1))
+                            TextBox1.Text = PoleZpet(txt(2))
                             RadioButton1.Checked = True
                             RadioButton2.Checked = True
                         Catch
@@ -60,8 +60,8 @@ Partial Public Class OpenAdvancedFeatures
                             e = value.IndexOf(">>")
                             'extrakce dat
                             txt = value.Substring(s, e - s).Split(";")
-                            textHodnota = txt(1).Trim(""""c)
-                            TextBox1.Text = txt(2).Trim(""""c)
+                            textHodnota = PoleZpet(txt(1))
+                            TextBox1.Text = PoleZpet(txt(2))
                             RadioButton1.Checked = True
                             RadioButton3.Checked = True
                         Catch
@@ -73,9 +73,9 @@ Partial Public Class OpenAdvancedFeatures
                             e = value.IndexOf(">>")
                             'extrakce dat
                             txt = value.Substring(s, e - s).Split(";")
-                            textHodnota = txt(1).Trim(""""c)
-                            TextBox3.Text = txt(2).Trim(""""c)
-                            TextBox4.Text = txt(3).Trim(""""c)
+                            textHodnota = PoleZpet(txt(1))
+                            TextBox3.Text = PoleZpet(txt(2))
+                            TextBox4.Text = PoleZpet(txt(3))
                             RadioButton4.Checked = True
                         Catch
                         End Try
@@ -86,7 +86,7 @@ Partial Public Class OpenAdvancedFeatures
                             e = value.IndexOf(">>")
                             'extrakce dat
                             txt = value.Substring(s, e - s).Split(";")
-                            textHodnota = txt(1).Trim(""""c)
+                            textHodnota = PoleZpet(txt(1))
                             RadioButton7.Checked = True
                             RadioButton8.Checked = True
                         Catch
@@ -98,7 +98,7 @@ Partial Public Class OpenAdvancedFeatures
                             e = value.IndexOf(">>")
                             'extrakce dat
                             txt = value.Substring(s, e - s).Split(";")
-                            textHodnota = txt(1).Trim(""""c)
+                            textHodnota = PoleZpet(txt(1))
                             RadioButton7.Checked = True
                             RadioButton9.Checked = True
                         Catch
@@ -170,26 +170,26 @@ Partial Public Class OpenAdvancedFeatures
             If RadioButton1.Checked = True Then
                 If RadioButton2.Checked = True Then
                     TextBox2.Text = textHodnota & TextBox1.Text
-                    mHodnota = $"<<$SAA;""{textHodnota}"";""{TextBox1.Text}"">>"
+                    mHodnota = $"<<$SAA;""{Pole(textHodnota)}"";""{Pole(TextBox1.Text)}"">>"
                 Else
                     TextBox2.Text = TextBox1.Text & textHodnota
-                    mHodnota = $"<<$SAB;""{textHodnota}"";""{TextBox1.Text}"">>"
+                    mHodnota = $"<<$SAB;""{Pole(textHodnota)}"";""{Pole(TextBox1.Text)}"">>"
                 End If
             End If
             If RadioButton4.Checked = True Then
                 ' With either box empty, the previous preview and mHodnota are kept.
                 If TextBox3.Text = "" Or TextBox4.Text = "" Then Exit Sub
                 TextBox2.Text = textHodnota.Replace(TextBox3.Text, TextBox4.Text)
-                mHodnota = $"<<$SR;""{textHodnota}"";""{TextBox3.Text}"";""{TextBox4.Text}"">>"
+                mHodnota = $"<<$SR;""{Pole(textHodnota)}"";""{Pole(TextBox3.Text)}"";""{Pole(TextBox4.Text)}"">>"
             End If
             If RadioButton7.Checked = True Then
                 If RadioButton8.Checked Then
                     TextBox2.Text = textHodnota.ToUpper()
-                    mHodnota = $"<<$SCU;""{textHodnota}"">>"
+                    mHodnota = $"<<$SCU;""{Pole(textHodnota)}"">>"
                 End If
                 If RadioButton9.Checked Then
                     TextBox2.Text = textHodnota.ToLower()
-                    mHodnota = $"<<$SCL;""{textHodnota}"">>"
+                    mHodnota = $"<<$SCL;""{Pole(textHodnota)}"">>"
                 End If
             End If
         End If
@@ -261,12 +261,22 @@ Partial Public Class OpenAdvancedFeatures
 
         Return VratCislo
     End Function
+    ''' <summary>
+    ''' A text field of a rule string keeps its own %, ;, " and > as %25, %3B, %22 and %3E, so that
+    ''' they cannot end the field or the rule. PoleZpet gives the text back.
+    ''' </summary>
+    Private Shared Function Pole(ByVal text As String) As String
+        Return text.Replace("%", "%25").Replace(";", "%3B").Replace("""", "%22").Replace(">", "%3E")
+    End Function
+    Private Shared Function PoleZpet(ByVal pole As String) As String
+        Return pole.Trim(""""c).Replace("%3E", ">").Replace("%22", """").Replace("%3B", ";").Replace("%25", "%")
+    End Function
 #Region "Public Sub"
     ''' <summary>
     ''' Applies a stored rule to one image. The tag's current value is read from bm, and the
     ''' original kept in field 1 of the rule is not used. A value that does not start with
-    ''' "&lt;&lt;$" is returned as is. On any exception the value is returned as it stood, which can
-    ''' still be the rule string.
+    ''' "&lt;&lt;$" is returned as is. A rule that cannot be applied, such as a date shift of a tag
+    ''' that the image lacks, throws rather than leave the rule string as the value.
     ''' </summary>
     Public Shared Function ProcessValue(ByRef bm As Bitmap, ByVal z As EXIFeditor.PopisZmen) As String
         Dim hodnota As String = z.NovaHodnota
@@ -287,19 +297,19 @@ Partial Public Class OpenAdvancedFeatures
                 s = z.NovaHodnota.IndexOf("<<") + 2
                 e = z.NovaHodnota.IndexOf(">>")
                 txt = z.NovaHodnota.Substring(s, e - s).Split(";")
-                hodnota = puvodniHodnota & txt(2).Trim(Chr(34))
+                hodnota = puvodniHodnota & PoleZpet(txt(2))
             End If
             If hodnota.Contains("$SAB") Then
                 s = z.NovaHodnota.IndexOf("<<") + 2
                 e = z.NovaHodnota.IndexOf(">>")
                 txt = z.NovaHodnota.Substring(s, e - s).Split(";")
-                hodnota = txt(2).Trim(Chr(34)) & puvodniHodnota
+                hodnota = PoleZpet(txt(2)) & puvodniHodnota
             End If
             If hodnota.Contains("$SR") Then
                 s = z.NovaHodnota.IndexOf("<<") + 2
                 e = z.NovaHodnota.IndexOf(">>")
                 txt = z.NovaHodnota.Substring(s, e - s).Split(";")
-                hodnota = puvodniHodnota.Replace(txt(2).Trim(Chr(34)), txt(3).Trim(Chr(34)))
+                hodnota = puvodniHodnota.Replace(PoleZpet(txt(2)), PoleZpet(txt(3)))
             End If
             If hodnota.Contains("$SCU") Then
                 s = z.NovaHodnota.IndexOf("<<") + 2
@@ -337,7 +347,7 @@ Partial Public Class OpenAdvancedFeatures
             End If
 
         Catch ex As Exception
-
+            Throw
         End Try
         Return hodnota
     End Function

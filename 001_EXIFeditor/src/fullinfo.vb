@@ -76,8 +76,8 @@ Public Class fullinfo
         s = Nothing
 
         XMLwriter = Nothing
-        ' The extension is compared in upper case, so ".txt" and ".TXT" both match. Any extension
-        ' other than these three writes no file.
+        ' The extension is compared in upper case, so ".txt" and ".TXT" both match; ".htm" is HTML
+        ' too. Any other extension writes no file and reports no export.
         Select Case System.IO.Path.GetExtension(fDial.FileName.ToUpper)
             Case ".TXT"
                 ' Encoding.Default is the system ANSI code page, not UTF-8. The HTML and XML
@@ -87,7 +87,7 @@ Public Class fullinfo
                 s.Write(tmp)
                 s.Close()
                 s = Nothing
-            Case ".HTML"
+            Case ".HTML", ".HTM"
                 s = New StreamWriter(fDial.FileName, False, System.Text.Encoding.Default)
                 radka = My.Settings.html_template
                 radka = radka.Replace("{filename}", System.Net.WebUtility.HtmlEncode(Text))
@@ -137,7 +137,8 @@ Public Class fullinfo
                     .Close()
                 End With
                 XMLwriter = Nothing
-
+            Case Else
+                Exit Sub
         End Select
         Form1.StatusBarPanel1.Text = String.Format(Msg(57), fDial.FileName)
     End Sub
