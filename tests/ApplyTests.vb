@@ -181,6 +181,8 @@ Public Class ApplyTests
             Dim vysledek As Func(Of String, PopisZmen, String) = Function(metoda, z) CStr(zmeny.GetMethod(metoda).Invoke(Nothing, {bm, z, names}))
             Assert.Equal("OK", vysledek("AddNewTag", New PopisZmen(33437, "FNumber", 5, "", "28/10")))
             Assert.Equal("28/10", ExifReader.ExifReader.EXIFread(bm, 33437, ""))
+            Assert.Equal("OK", vysledek("AddNewTag", New PopisZmen(0, "GPSVersionID", 1, "", "2 2 0 0")))
+            Assert.Equal("2 2 0 0", ExifReader.ExifReader.EXIFread(bm, 0, ""))
             Assert.Equal("OK", vysledek("ModifyTag", New PopisZmen(274, "Orientation", 3, "6", "1")))
             Assert.Equal("1", ExifReader.ExifReader.EXIFread(bm, 274, ""))
             Assert.NotEqual("OK", vysledek("ModifyTag", New PopisZmen(274, "Orientation", 3, "1", "up")))

@@ -193,16 +193,19 @@ Public Class EditingTests
     <Fact>
     Public Sub AppliedQueueAddsModifiesDeletesAndWarnsOfARationalWithoutSlash()
         funkce.SeznamZmen.AddRange({New PopisZmen(33437, "FNumber", 5, "", "28/10"), New PopisZmen(315, "Artist", 2, "Jane Doe", "John"),
-                                    New PopisZmen(272, "Model", 2, "Model X 100", ""), New PopisZmen(33434, "ExposureTime", 5, "1/250", "60")})
+                                    New PopisZmen(272, "Model", 2, "Model X 100", ""), New PopisZmen(33434, "ExposureTime", 5, "1/250", "60"),
+                                    New PopisZmen(5, "GPSAltitudeRef", 1, "", "1")})
         Using bm As New Bitmap(Photo("a.jpg"))
             Dim log As ArrayList = Invoke(Editor, "ZapsatZmeny", bm)
             Assert.Equal({"Add tag FNumber (33437) = 28/10|OK|1", "Modify tag Artist (315) = John|OK|1", "Delete tag Model (272)|OK|1",
-                          "Modify tag ExposureTime (33434) = 60|A rational value is written as numerator/denominator; the tag was not changed.|2"},
+                          "Modify tag ExposureTime (33434) = 60|A rational value is written as numerator/denominator; the tag was not changed.|2",
+                          "Add tag GPSAltitudeRef (5) = 1|OK|1"},
                          log.Cast(Of Object).Select(Function(l) String.Format("{0}|{1}|{2}", Field(l, "operace"), Field(l, "vysledek"), CInt(Field(l, "ikona")))))
             Assert.Equal("28/10", ExifReader.ExifReader.EXIFread(bm, 33437, ""))
             Assert.Equal("John", ExifReader.ExifReader.EXIFread(bm, 315, ""))
             Assert.DoesNotContain(272, bm.PropertyIdList)
             Assert.Equal("1/250", ExifReader.ExifReader.EXIFread(bm, 33434, ""))
+            Assert.Equal("1", ExifReader.ExifReader.EXIFread(bm, 5, ""))
         End Using
     End Sub
 End Class

@@ -823,7 +823,8 @@ Partial Public Class Form1
 
         Try
             Select Case typ
-                Case ExifReader.ExifReader.TagTypes.UndefinedOne, ExifReader.ExifReader.TagTypes.String
+                Case ExifReader.ExifReader.TagTypes.UndefinedOne, ExifReader.ExifReader.TagTypes.String, EXIFtype.ETByte
+                    ' Byte values are written from their text, as "2 2 0 0" for GPSVersionID.
                     ExifReader.ExifReader.EXIFwrite(bmp, ID, CStr(nahradni_hodnota))
                 Case ExifReader.ExifReader.TagTypes.Short
                     ' Non-numeric text makes CInt throw, which is logged as an error for this tag.

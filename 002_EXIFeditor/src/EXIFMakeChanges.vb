@@ -65,7 +65,8 @@ Module EXIFMakeChanges
             'Zápis nové hodnoty podle typu
             Select Case ptfTagType
                 Case ExifReader.ExifReader.TagTypes.String, _
-                     ExifReader.ExifReader.TagTypes.Custom
+                     ExifReader.ExifReader.TagTypes.Custom, _
+                     Form1.EXIFtype.ETByte
                     ExifReader.ExifReader.EXIFwrite(bmp, pTagBlock, value)
                 Case ExifReader.ExifReader.TagTypes.UInt16
                     ExifReader.ExifReader.EXIFwrite(bmp, pTagBlock, CType(value, Int32))
