@@ -9,14 +9,14 @@ Public Class About
     ''' Each label's designer text acts as a caption prefix, so the values are appended. This runs
     ''' once per form load, so they are not added twice.
     ''' </summary>
-    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub About_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         RezimAktualizace = False
 
         Label5.Text &= My.Application.Info.ProductName
 
         Label6.Text &= My.Application.Info.CompanyName
         ' The Homepage setting is a format string with {0} replaced by the product name. The link
-        ' click at 317 builds the same address.
+        ' click handler builds the same address.
         LinkLabel1.Text &= String.Format(My.Settings.Homepage, Me.ProductName)
         TextBox1.Text = My.Application.Info.Description
         Label3.Text = My.Application.Info.Version.ToString
@@ -26,7 +26,7 @@ Public Class About
     Private Function CheckVersion() As String
 
         Dim webClient As New WebClient()
-        Dim MyCredentialCache As NetworkCredential = Nothing
+        Dim MyCredential As NetworkCredential = Nothing
         Dim myCache As CredentialCache = Nothing
 
         Dim username As String = ""
@@ -67,13 +67,13 @@ Public Class About
                 password = f.PasswordTextBox.Text
 
                 myCache = New CredentialCache
-                MyCredentialCache = New NetworkCredential(username, password, domain)
+                MyCredential = New NetworkCredential(username, password, domain)
 
                 'NEJASNÉ CO přesně NASTAVUJE tato metoda:
-                myCache.Add(New Uri(url), "basic", MyCredentialCache)
+                myCache.Add(New Uri(url), "basic", MyCredential)
 
                 'přidelení práv:
-                webClient.Proxy.Credentials = MyCredentialCache
+                webClient.Proxy.Credentials = MyCredential
 
                 Try
                     OnlineVer = webClient.DownloadString(url)
@@ -89,7 +89,7 @@ Public Class About
         ' Returning "" tells the caller that no version was obtained, whether the dialog was
         ' cancelled or both downloads failed.
         If OnlineVer = "" Then
-            sb.Text = Funkce.Msg(42) & vbNewLine & "(" & Err & ")"
+            sb.Text = funkce.Msg(42) & vbNewLine & "(" & Err & ")"
         End If
 
         webClient.Dispose()
@@ -101,7 +101,7 @@ Public Class About
         ' Once a newer version is found, further clicks do nothing.
         If RezimAktualizace Then Return
         Label4.Text = "---"
-        sb.Text = Funkce.Msg(46)
+        sb.Text = funkce.Msg(46)
         ' Repaints the status text before the blocking download.
         My.Application.DoEvents()
 
@@ -113,11 +113,11 @@ Public Class About
 
             If OnlineVerzeJeNovejsi() Then
                 RezimAktualizace = True
-                sb.Text = Funkce.Msg(43)
-                FsButton1.Text = Funkce.Msg(44)
+                sb.Text = funkce.Msg(43)
+                FsButton1.Text = funkce.Msg(44)
             Else
                 RezimAktualizace = False
-                sb.Text = Funkce.Msg(45)
+                sb.Text = funkce.Msg(45)
             End If
         End If
     End Sub

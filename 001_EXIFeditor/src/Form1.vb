@@ -155,19 +155,19 @@ Partial Public Class Form1
     Private Function dec2baseN(ByVal value As Integer, ByVal outBase As Integer) As String
         Dim zaklad As Object = outBase
         Dim zbytek As Object = value
-        Dim operation As Object
-        Dim operation1 As Object
+        Dim cislice As Object
+        Dim vysledek As Object
 
         Do
-            operation = (zbytek Mod zaklad)
+            cislice = (zbytek Mod zaklad)
             zbytek = Int(zbytek / zaklad)
-            If operation >= 10 Then
-                operation = Chr(CInt(65 + (operation - 10)))
+            If cislice >= 10 Then
+                cislice = Chr(CInt(65 + (cislice - 10)))
             End If
-            operation1 = operation1 & CStr(operation)
+            vysledek = vysledek & CStr(cislice)
         Loop While zbytek <> 0
 
-        Return (StrReverse(CType(operation1, String)))
+        Return (StrReverse(CType(vysledek, String)))
 
     End Function
 
@@ -235,13 +235,13 @@ Partial Public Class Form1
     Private Function UlozitSoubor(ByRef im As Bitmap, ByVal Filename As String, ByRef FDO As FileDateOptions) As Log
         UlozitSoubor.operace = funkce.Msg.Item(35)
 
-        Dim tlogos As String = IO.Path.GetTempFileName
+        Dim tmpFilename As String = IO.Path.GetTempFileName
         Try
             ep.Param(0) = New EncoderParameter(Encoder.Quality, CType(Convert.ToInt32(FDO.NumericUpDown1.Value), Int64))
-            im.Save(tlogos, cod, ep)
+            im.Save(tmpFilename, cod, ep)
             If FDO.RadioButton2.Checked Then
 
-                IO.File.SetLastWriteTime(tlogos, IO.File.GetLastWriteTime(Filename))
+                IO.File.SetLastWriteTime(tmpFilename, IO.File.GetLastWriteTime(Filename))
             End If
             If FDO.RadioButton3.Checked Then
                 Dim tagid As Integer = CInt(CType(FDO.typ_datumu.SelectedItem, ComboboxItem_ex).Hodnota)
@@ -261,7 +261,7 @@ Partial Public Class Form1
                 End If
                 ' The date is set on the temp file because File.Copy carries the last-write time
                 ' over to the target.
-                IO.File.SetLastWriteTime(tlogos, filedatum)
+                IO.File.SetLastWriteTime(tmpFilename, filedatum)
             End If
             ' The bitmap was opened from Filename and GDI+ keeps that file locked while it lives,
             ' so it must be disposed before copying over Filename. ByRef clears the caller's
@@ -273,17 +273,17 @@ Partial Public Class Form1
             ' If neither destination option is checked, nothing is copied and the temp file is
             ' only deleted.
             If FDO.RadioButton4.Checked Then
-                IO.File.Copy(tlogos, Filename, True)
+                IO.File.Copy(tmpFilename, Filename, True)
             ElseIf FDO.RadioButton5.Checked Then
-                IO.File.Copy(tlogos, destinace & "\" & IO.Path.GetFileName(Filename), True)
+                IO.File.Copy(tmpFilename, destinace & "\" & IO.Path.GetFileName(Filename), True)
             End If
-            IO.File.Delete(tlogos)
+            IO.File.Delete(tmpFilename)
             UlozitSoubor.ikona = log_ikona.OK
             UlozitSoubor.vysledek = "OK"
         Catch ex As Exception
             UlozitSoubor.ikona = log_ikona.Chyba
             UlozitSoubor.vysledek = ex.Message
-            IO.File.Delete(tlogos)
+            IO.File.Delete(tmpFilename)
         End Try
     End Function
     Private Function GetEncoderInfo(ByVal mimeType As String) As ImageCodecInfo
@@ -475,7 +475,7 @@ Partial Public Class Form1
             .Dispose()
         End With
     End Sub
-    Private Sub FsButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportButton.Click
+    Private Sub ExportButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportButton.Click
         EIDialog()
     End Sub
     Private Sub EIDialog()
@@ -684,7 +684,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' The About window toggles the same way; the button colour shows whether it is open.
     ''' </summary>
-    Private Sub FsButton1_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FsButton1.Click
+    Private Sub FsButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FsButton1.Click
         If AboutWindow Is Nothing Then
             FsButton1.ThemeColor = Color.Gold
             SysInfo()
@@ -1197,9 +1197,9 @@ Partial Public Class Form1
                     node.Nodes.Add(New TreeNode((d.operace) & ", " & (d.vysledek), d.ikona, d.ikona))
                 Next
 
-                Dim nolog As Log
-                nolog = UlozitSoubor(bmp, i.Hodnota, FDO)
-                node.Nodes.Add(New TreeNode((nolog.operace) & ", " & (nolog.vysledek), nolog.ikona, nolog.ikona))
+                Dim ulozeni As Log
+                ulozeni = UlozitSoubor(bmp, i.Hodnota, FDO)
+                node.Nodes.Add(New TreeNode((ulozeni.operace) & ", " & (ulozeni.vysledek), ulozeni.ikona, ulozeni.ikona))
                 ' A save that failed before it released the bitmap leaves it to be disposed here.
                 If bmp IsNot Nothing Then bmp.Dispose()
                 bmp = Nothing

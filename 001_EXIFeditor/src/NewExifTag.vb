@@ -112,16 +112,16 @@ Public Class NewExifTag
                 ' IsNumeric, so an empty rational is rejected.
                 If TextBox1.Text = "" Then TextBox1.Text = "/"
                 Dim poleStr() As String
-                Dim cisla_nemusi_byt_cela As Boolean = True
+                Dim spravny_zlomek As Boolean = True
                 Try
                     poleStr = TextBox1.Text.Split("/"c)
                     ' Input without "/" gives one part, and poleStr(1) throws into the Catch.
                     ' "72/1" passes, while "72" and "a/1" fail.
-                    If IsNumeric(poleStr(0)) And IsNumeric(poleStr(1)) Then cisla_nemusi_byt_cela = True Else cisla_nemusi_byt_cela = False
+                    If IsNumeric(poleStr(0)) And IsNumeric(poleStr(1)) Then spravny_zlomek = True Else spravny_zlomek = False
                 Catch
-                    cisla_nemusi_byt_cela = False
+                    spravny_zlomek = False
                 End Try
-                If Not cisla_nemusi_byt_cela Then
+                If Not spravny_zlomek Then
                     err.SetError(TextBox1, Msg(21))
                     StatusBar1.Panels(0).Text = Msg(21)
                 End If

@@ -1,4 +1,4 @@
-Imports System.io
+Imports System.IO
 Imports System.Text
 Imports System.Xml
 
@@ -8,13 +8,13 @@ Public Class fullinfo
         Dim item As ListViewItem = ListView1.SelectedItems(0)
         ' The second column holds the decimal tag ID (the first its hex text), which is matched
         ' against the EXIFtag of the main window's combo box entries.
-        Dim SelctedTag As Integer = CInt(item.SubItems(1).Text)
+        Dim SelectedTag As Integer = CInt(item.SubItems(1).Text)
         Dim List_item As ListViewItem
         For Each List_item In basicWindow.ComboBox1.Items
             Dim pom As ListBoxItem_ext = DirectCast(List_item, ListBoxItem_ext)
             ' The loop does not stop at a match, so if several entries share the tag number, the
             ' last one stays selected.
-            If pom.EXIFtag = SelctedTag Then
+            If pom.EXIFtag = SelectedTag Then
                 basicWindow.ComboBox1.SelectedItem = List_item
             End If
         Next

@@ -40,54 +40,54 @@ Module EXIFMakeChanges
     End Function
 
     Public Function DelTag(ByRef bmp As Bitmap, ByVal z As PopisZmen, ByVal ExifNazvy As ArrayList) As String
-        Dim pTagBlock As Integer = z.Tag
+        Dim ID As Integer = z.Tag
 
         DelTag = ""
         Try
-            ExifReader.ExifReader.EXIFRemoveTag(bmp, pTagBlock)
+            ExifReader.ExifReader.EXIFRemoveTag(bmp, ID)
             DelTag = "OK"
-        Catch Err As Exception
-            DelTag = Err.Message
+        Catch ex As Exception
+            DelTag = ex.Message
         End Try
     End Function
 
     Public Function ModifyTag(ByRef bmp As Bitmap, ByVal z As PopisZmen, ByVal ExifNazvy As ArrayList) As String
-        Dim pTagBlock As Integer = z.Tag
-        Dim ptfTagType As ExifReader.ExifReader.TagTypes
+        Dim ID As Integer = z.Tag
+        Dim typ As ExifReader.ExifReader.TagTypes
         Dim value As String = OpenAdvancedFeatures.ProcessValue(bmp, z)
-        Dim arrTemp() As String
+        Dim cisla() As String
 
         'Hodnota
-        ptfTagType = z.Type
+        typ = z.Type
 
         ModifyTag = ""
         Try
             'Zápis nové hodnoty podle typu
-            Select Case ptfTagType
+            Select Case typ
                 Case ExifReader.ExifReader.TagTypes.String, _
                      ExifReader.ExifReader.TagTypes.Custom, _
                      Form1.EXIFtype.ETByte
-                    ExifReader.ExifReader.EXIFwrite(bmp, pTagBlock, value)
+                    ExifReader.ExifReader.EXIFwrite(bmp, ID, value)
                 Case ExifReader.ExifReader.TagTypes.UInt16
-                    ExifReader.ExifReader.EXIFwrite(bmp, pTagBlock, CType(value, Int32))
+                    ExifReader.ExifReader.EXIFwrite(bmp, ID, CType(value, Int32))
                 Case ExifReader.ExifReader.TagTypes.UInt32, _
                      ExifReader.ExifReader.TagTypes.Int
-                    ExifReader.ExifReader.EXIFwrite(bmp, pTagBlock, CType(value, Int32))
+                    ExifReader.ExifReader.EXIFwrite(bmp, ID, CType(value, Int32))
                 Case ExifReader.ExifReader.TagTypes.Unsigned, _
                      ExifReader.ExifReader.TagTypes.UnsignedFloat
                     If value.IndexOf("/") = -1 Then
                         ModifyTag = Msg(15)
                         Exit Function
                     Else
-                        arrTemp = value.Split("/")
-                        ExifReader.ExifReader.EXIFwrite(bmp, pTagBlock, CType(arrTemp(0), Integer), CType(arrTemp(1), Integer))
+                        cisla = value.Split("/")
+                        ExifReader.ExifReader.EXIFwrite(bmp, ID, CType(cisla(0), Integer), CType(cisla(1), Integer))
                     End If
             End Select
 
             ModifyTag = "OK"
 
-        Catch Err As Exception
-            ModifyTag = Err.Message
+        Catch ex As Exception
+            ModifyTag = ex.Message
             Exit Function
         End Try
     End Function

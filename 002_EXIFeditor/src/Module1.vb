@@ -123,7 +123,7 @@ Module Module1
 
     Private Function GetSoap() As ArrayList
 
-        Dim soupscript As ArrayList = New ArrayList
+        Dim seznam As ArrayList = New ArrayList
         Dim formatter As New SoapFormatter With {.Binder = New SeznamZmenBinder}
 
         Dim inf As Stream = Nothing
@@ -131,16 +131,16 @@ Module Module1
         'otevření souboru a deserializace
         Try
             inf = New FileStream(SOAPfile, FileMode.Open)
-            soupscript = CType(formatter.Deserialize(inf), ArrayList)
+            seznam = CType(formatter.Deserialize(inf), ArrayList)
             inf.Close()
         Catch ex As Exception
             System.Console.WriteLine(ex.Message)
             If inf IsNot Nothing Then inf.Close()
             'an unreadable list is not applied
-            soupscript = Nothing
+            seznam = Nothing
         End Try
 
-        Return soupscript
+        Return seznam
 
     End Function
 
