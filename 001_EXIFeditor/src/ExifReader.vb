@@ -137,22 +137,17 @@ Namespace Global.ExifReader
         End Enum
 
         ''' <summary>
-        ''' EXIF type codes; each code has two names, both in use.
+        ''' EXIF type codes.
         ''' </summary>
         Public Enum TagTypes As Short
+            [Byte] = 1
             [String] = 2
             [Short] = 3
-            UInt16 = 3
             [ULong] = 4
-            UInt32 = 4
             URational = 5
-            Unsigned = 5
-            UndefinedOne = 7
-            Custom = 7
+            Undefined = 7
             SLong = 9
-            Int = 9
             SRational = 10
-            UnsignedFloat = 10
         End Enum
 
         ''' <summary>
@@ -230,7 +225,7 @@ Namespace Global.ExifReader
             Dim p As PropertyItem = CType(Activator.CreateInstance(GetType(PropertyItem), True), PropertyItem)
             p.Id = id
             p.Type = EXIFtype(bm, id)
-            If p.Type = 0 Then p.Type = TagTypes.UndefinedOne
+            If p.Type = 0 Then p.Type = TagTypes.Undefined
             p.Value = TextToValue(id, p.Type, value)
             p.Len = p.Value.Length
             bm.SetPropertyItem(p)
@@ -282,7 +277,7 @@ Namespace Global.ExifReader
             If bm IsNot Nothing AndAlso Array.IndexOf(bm.PropertyIdList, tagId) >= 0 Then Return bm.GetPropertyItem(tagId).Type
             Select Case tagId
                 Case 0, 5
-                    Return 1
+                    Return TagTypes.Byte
                 Case 1, 3, 8, 9, 10, 12, 14, 16, 18, 19, 21, 23, 25, 29, 270, 271, 272, 305, 306, 315, 33432, 34852,
                      36867, 36868, 37520, 37521, 37522, 40964, 42016
                     Return TagTypes.String
@@ -295,7 +290,7 @@ Namespace Global.ExifReader
                      37378, 37381, 37382, 37386, 41483, 41486, 41487, 41493, 41988
                     Return TagTypes.URational
                 Case 27, 28, 34856, 36864, 37121, 37500, 37510, 40960, 41484, 41728, 41729, 41730, 41995
-                    Return TagTypes.UndefinedOne
+                    Return TagTypes.Undefined
                 Case 37377, 37379, 37380
                     Return TagTypes.SRational
             End Select
@@ -309,14 +304,14 @@ Namespace Global.ExifReader
             Dim nazev As String
             Dim popis As String
             Select Case typeCode
-                Case 1 : nazev = "Byte" : popis = "whole numbers from 0 to 255, separated by spaces"
-                Case 2 : nazev = "ASCII" : popis = "text"
-                Case 3 : nazev = "Short" : popis = "whole numbers from 0 to 65535, separated by spaces"
-                Case 4 : nazev = "Long" : popis = "whole numbers from 0 to 4294967295, separated by spaces"
-                Case 5 : nazev = "Rational" : popis = "fractions numerator/denominator of whole numbers from 0, such as 1/250"
-                Case 7 : nazev = "Undefined" : popis = "text, or byte values from 0 to 255 separated by spaces"
-                Case 9 : nazev = "SLong" : popis = "whole numbers, also negative, separated by spaces"
-                Case 10 : nazev = "SRational" : popis = "fractions numerator/denominator of whole numbers, also negative, such as -1/3"
+                Case TagTypes.Byte : nazev = "Byte" : popis = "whole numbers from 0 to 255, separated by spaces"
+                Case TagTypes.String : nazev = "ASCII" : popis = "text"
+                Case TagTypes.Short : nazev = "Short" : popis = "whole numbers from 0 to 65535, separated by spaces"
+                Case TagTypes.ULong : nazev = "Long" : popis = "whole numbers from 0 to 4294967295, separated by spaces"
+                Case TagTypes.URational : nazev = "Rational" : popis = "fractions numerator/denominator of whole numbers from 0, such as 1/250"
+                Case TagTypes.Undefined : nazev = "Undefined" : popis = "text, or byte values from 0 to 255 separated by spaces"
+                Case TagTypes.SLong : nazev = "SLong" : popis = "whole numbers, also negative, separated by spaces"
+                Case TagTypes.SRational : nazev = "SRational" : popis = "fractions numerator/denominator of whole numbers, also negative, such as -1/3"
                 Case Else : nazev = "Unknown" : popis = "no value can be written"
             End Select
             If describe Then Return nazev & ": " & popis
@@ -327,19 +322,19 @@ Namespace Global.ExifReader
             Dim v As Byte() = If(p.Value, New Byte() {})
             Dim casti As New List(Of String)
             Select Case p.Type
-                Case 2
+                Case TagTypes.String
                     Return Encoding.Default.GetString(v).TrimEnd(ChrW(0))
-                Case 3
+                Case TagTypes.Short
                     For i As Integer = 0 To v.Length - 2 Step 2
                         casti.Add(BitConverter.ToUInt16(v, i).ToString)
                     Next
-                Case 4, 9
+                Case TagTypes.ULong, TagTypes.SLong
                     For i As Integer = 0 To v.Length - 4 Step 4
-                        casti.Add(If(p.Type = 4, BitConverter.ToUInt32(v, i).ToString, BitConverter.ToInt32(v, i).ToString))
+                        casti.Add(If(p.Type = TagTypes.ULong, BitConverter.ToUInt32(v, i).ToString, BitConverter.ToInt32(v, i).ToString))
                     Next
-                Case 5, 10
+                Case TagTypes.URational, TagTypes.SRational
                     For i As Integer = 0 To v.Length - 8 Step 8
-                        If p.Type = 5 Then
+                        If p.Type = TagTypes.URational Then
                             casti.Add(BitConverter.ToUInt32(v, i) & "/" & BitConverter.ToUInt32(v, i + 4))
                         Else
                             casti.Add(BitConverter.ToInt32(v, i) & "/" & BitConverter.ToInt32(v, i + 4))
@@ -349,7 +344,7 @@ Namespace Global.ExifReader
                     ' UserComment starts with an 8-byte character code; other undefined values are
                     ' text when every byte is printable.
                     If p.Id = TagNames.UserComment AndAlso v.Length >= 8 Then Return Encoding.Default.GetString(v, 8, v.Length - 8).TrimEnd(ChrW(0))
-                    If p.Type = 7 AndAlso Array.TrueForAll(v, AddressOf IsPrintable) Then Return Encoding.ASCII.GetString(v)
+                    If p.Type = TagTypes.Undefined AndAlso Array.TrueForAll(v, AddressOf IsPrintable) Then Return Encoding.ASCII.GetString(v)
                     For Each b As Byte In v
                         casti.Add(b.ToString)
                     Next
@@ -361,29 +356,29 @@ Namespace Global.ExifReader
             Dim v As New List(Of Byte)
             Dim casti As String() = text.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
             Select Case typ
-                Case 1
+                Case TagTypes.Byte
                     For Each c As String In casti
                         v.Add(CByte(c))
                     Next
-                Case 2
+                Case TagTypes.String
                     v.AddRange(Encoding.Default.GetBytes(text))
                     v.Add(0)
-                Case 3
+                Case TagTypes.Short
                     For Each c As String In casti
                         v.AddRange(BitConverter.GetBytes(CUShort(c)))
                     Next
-                Case 4
+                Case TagTypes.ULong
                     For Each c As String In casti
                         v.AddRange(BitConverter.GetBytes(CUInt(c)))
                     Next
-                Case 9
+                Case TagTypes.SLong
                     For Each c As String In casti
                         v.AddRange(BitConverter.GetBytes(CInt(c)))
                     Next
-                Case 5, 10
+                Case TagTypes.URational, TagTypes.SRational
                     For Each c As String In casti
                         Dim zlomek As String() = c.Split("/"c)
-                        If typ = 5 Then
+                        If typ = TagTypes.URational Then
                             v.AddRange(BitConverter.GetBytes(CUInt(zlomek(0))))
                             v.AddRange(BitConverter.GetBytes(CUInt(zlomek(1))))
                         Else

@@ -823,7 +823,7 @@ Partial Public Class Form1
 
         Try
             Select Case typ
-                Case ExifReader.ExifReader.TagTypes.UndefinedOne, ExifReader.ExifReader.TagTypes.String, EXIFtype.ETByte
+                Case ExifReader.ExifReader.TagTypes.Undefined, ExifReader.ExifReader.TagTypes.String, ExifReader.ExifReader.TagTypes.Byte
                     ' Byte values are written from their text, as "2 2 0 0" for GPSVersionID.
                     ExifReader.ExifReader.EXIFwrite(bmp, ID, CStr(nahradni_hodnota))
                 Case ExifReader.ExifReader.TagTypes.Short

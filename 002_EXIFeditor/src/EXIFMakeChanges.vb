@@ -65,16 +65,16 @@ Module EXIFMakeChanges
             'Zápis nové hodnoty podle typu
             Select Case typ
                 Case ExifReader.ExifReader.TagTypes.String, _
-                     ExifReader.ExifReader.TagTypes.Custom, _
-                     Form1.EXIFtype.ETByte
+                     ExifReader.ExifReader.TagTypes.Undefined, _
+                     ExifReader.ExifReader.TagTypes.Byte
                     ExifReader.ExifReader.EXIFwrite(bmp, ID, value)
-                Case ExifReader.ExifReader.TagTypes.UInt16
+                Case ExifReader.ExifReader.TagTypes.Short
                     ExifReader.ExifReader.EXIFwrite(bmp, ID, CType(value, Int32))
-                Case ExifReader.ExifReader.TagTypes.UInt32, _
-                     ExifReader.ExifReader.TagTypes.Int
+                Case ExifReader.ExifReader.TagTypes.ULong, _
+                     ExifReader.ExifReader.TagTypes.SLong
                     ExifReader.ExifReader.EXIFwrite(bmp, ID, CType(value, Int32))
-                Case ExifReader.ExifReader.TagTypes.Unsigned, _
-                     ExifReader.ExifReader.TagTypes.UnsignedFloat
+                Case ExifReader.ExifReader.TagTypes.URational, _
+                     ExifReader.ExifReader.TagTypes.SRational
                     If value.IndexOf("/") = -1 Then
                         ModifyTag = Msg(15)
                         Exit Function
