@@ -119,29 +119,28 @@ Partial Public Class Form1
             If novahodnota <> "" Then
                 TextBox2.Text = novahodnota
             Else
-                TextBox2.Text = (CType(ComboBox1.SelectedItem, ListBoxItem_ext).EXIFHodnota)
+                TextBox2.Text = .EXIFHodnota
             End If
             TextBox3.Text = tagid
             TextBox4.Text = dec2baseN(tagid, 16).ToString.ToLower
-            Dim typ As Int16 = CType(ComboBox1.SelectedItem, ListBoxItem_ext).EXIFtyp
+            Dim typ As Int16 = .EXIFtyp
             ' EXIFtypes keys are boxed EXIFtype values and a boxed Short would not equal them,
             ' hence the cast. A code with no entry yields an empty name.
             StatusBar1.Panels.Item(0).Text = "EXIF type: " & typ & " (" & EXIFtypes.Item(CType(typ, EXIFtype)) & ")"
             ToolTip1.SetToolTip(StatusBar1, ExifReader.ExifReader.EXIFTypeToString(typ, True))
 
-            povoleneTypy = New Int16() {2, 3, 4, 5, 10}
-            ' Queuing is allowed only for type codes 2, 3, 4, 5 and 10 (ASCII, Short, Long,
-            ' Rational, SRational in EXIFtype) and for tag 37510.
-            GlassButton3.Enabled = (Array.IndexOf(povoleneTypy, typ) >= 0) Or tagid = 37510
+            povoleneTypy = New Int16() {EXIFtype.ETAscii, EXIFtype.ETShort, EXIFtype.ETlong, EXIFtype.ETrational, EXIFtype.ETsrational}
+            ' Queuing is allowed only for these types and for UserComment.
+            GlassButton3.Enabled = (Array.IndexOf(povoleneTypy, typ) >= 0) Or tagid = ExifReader.ExifReader.TagNames.UserComment
 
             ' Assigning TextBox2.Text above has already run TextBox2_TextChanged, which locks
-            ' every "<<$" value. This line unlocks it again for the editable types and tag 37510.
-            TextBox2.ReadOnly = (TextBox2.Text.StartsWith("<<$")) And Not ((Array.IndexOf(povoleneTypy, typ) >= 0) Or tagid = 37510)
+            ' every "<<$" value. This line unlocks it again for the editable types and UserComment.
+            TextBox2.ReadOnly = (TextBox2.Text.StartsWith("<<$")) And Not ((Array.IndexOf(povoleneTypy, typ) >= 0) Or tagid = ExifReader.ExifReader.TagNames.UserComment)
             ' Only these three tags enable the date editor, which expects their value as
             ' yyyy:MM:dd HH:mm:ss.
-            typovaneHodnoty = New Int32() {306, 36867, 36868}
-            FsButton8.Enabled = Array.IndexOf(typovaneHodnoty, CType(ComboBox1.SelectedItem, ListBoxItem_ext).EXIFtag) >= 0
-            LockUpDown = (Array.IndexOf(typovaneHodnoty, CType(ComboBox1.SelectedItem, ListBoxItem_ext).EXIFtag) >= 0) Or (Array.IndexOf(povoleneTypy, typ) >= 0) Or (tagid = 37510)
+            typovaneHodnoty = New Int32() {ExifReader.ExifReader.TagNames.DateTime, ExifReader.ExifReader.TagNames.DateTimeOriginal, ExifReader.ExifReader.TagNames.DateTimeDigitized}
+            FsButton8.Enabled = Array.IndexOf(typovaneHodnoty, tagid) >= 0
+            LockUpDown = (Array.IndexOf(typovaneHodnoty, tagid) >= 0) Or (Array.IndexOf(povoleneTypy, typ) >= 0) Or (tagid = ExifReader.ExifReader.TagNames.UserComment)
             FsButton9.Enabled = LockUpDown
             PictureBox1.Visible = TextBox2.Text.StartsWith("<<$")
         End With
@@ -388,8 +387,8 @@ Partial Public Class Form1
             Dim lvi As New ListViewItem
             InfoWindow = New fullinfo
             Dim hodnoty As ExifData.EXIFsubtagyDataTable = funkce.GetValueTable
-            udaj = ExifReader.ExifReader.EXIFread(bm, 271, "")   'maker
-            udaj = udaj & " " & ExifReader.ExifReader.EXIFread(bm, 272, "")
+            udaj = ExifReader.ExifReader.EXIFread(bm, ExifReader.ExifReader.TagNames.Make, "")
+            udaj = udaj & " " & ExifReader.ExifReader.EXIFread(bm, ExifReader.ExifReader.TagNames.Model, "")
             udaj = udaj.Trim()
             Dim fw As fullinfo = InfoWindow
             With fw
@@ -723,12 +722,12 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Drops entries of type 7 (ETundefined) and of type 0, which has no EXIFtype name.
+    ''' Drops entries of type ETundefined and of type 0, which has no EXIFtype name.
     ''' </summary>
     Private Function OdstranUndefined(ByVal ArrList As ArrayList) As ArrayList
         Dim NewList As New ArrayList
         For Each polozka As ExifReader.ExifReader.EXIFnamesClass In ArrList
-            If (polozka.Type <> 7) And (polozka.Type <> 0) Then
+            If (polozka.Type <> EXIFtype.ETundefined) And (polozka.Type <> 0) Then
                 NewList.Add(polozka)
             End If
         Next

@@ -72,9 +72,9 @@ Public Class NewExifTag
         TextBox3.Text = TypeLong
         TextBox4.Text = ExifReader.ExifReader.EXIFTypeToString(TypeLong, False)
         ToolTip1.SetToolTip(TextBox1, ExifReader.ExifReader.EXIFTypeToString(TypeLong, True))
-        ' Type code 7 blocks OK unless AllowUNDEFINED is set. This is recomputed on every tag or
+        ' An undefined type blocks OK unless AllowUNDEFINED is set. This is recomputed on every tag or
         ' base change.
-        If TypeLong = 7 And Not AllowUNDEFINED Then
+        If TypeLong = ExifReader.ExifReader.TagTypes.Undefined And Not AllowUNDEFINED Then
             GlassButton1.Enabled = False
         Else
             GlassButton1.Enabled = True

@@ -6,7 +6,7 @@ Partial Public Class OpenAdvancedFeatures
     End Enum
 
     'tags lists
-    Private TypDatum() As Integer = {306, 36867, 36868}
+    Private TypDatum() As Integer = {ExifReader.ExifReader.TagNames.DateTime, ExifReader.ExifReader.TagNames.DateTimeOriginal, ExifReader.ExifReader.TagNames.DateTimeDigitized}
 
     'Properties
     Private mHodnota As String = ""
