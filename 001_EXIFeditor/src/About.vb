@@ -128,7 +128,6 @@ Public Class About
 
     Private Function OnlineVerzeJeNovejsi() As Boolean
 
-        Dim ret As Boolean = False
         Dim arLocal(3) As Integer
         Dim arRemote(3) As Integer
         Dim j As Integer = 0
@@ -159,7 +158,7 @@ Public Class About
             sb.Text = ex.Message
         End Try
 
-        Return ret
+        Return False
     End Function
 
 End Class

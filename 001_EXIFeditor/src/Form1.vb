@@ -122,7 +122,7 @@ Partial Public Class Form1
                 TextBox2.Text = .EXIFHodnota
             End If
             TextBox3.Text = tagid
-            TextBox4.Text = dec2baseN(tagid, 16).ToString.ToLower
+            TextBox4.Text = dec2baseN(tagid, 16).ToLower
             Dim typ As Int16 = .EXIFtyp
             ' EXIFtypes keys are boxed EXIFtype values and a boxed Short would not equal them,
             ' hence the cast. A code with no entry yields an empty name.
@@ -299,9 +299,8 @@ Partial Public Class Form1
 
         Module1.basicWindow = Me
         funkce.MsgRead("")
-        Me.ep.Param(0) = New EncoderParameter(Encoder.Quality, CType(My.Settings.JPEG_quality, Integer))
+        Me.ep.Param(0) = New EncoderParameter(Encoder.Quality, My.Settings.JPEG_quality)
 
-        Dim x As ImageCodecInfo() = ImageCodecInfo.GetImageEncoders
         ToolTip1.SetToolTip(FsButton1, funkce.Msg.Item(5) & Application.ProductName)
 
         ' Keys must be EXIFtype to match the cast in ComboBox1_SelectedIndexChanged. Hashtable.Add
@@ -427,18 +426,15 @@ Partial Public Class Form1
     ''' </summary>
     Private Function Dec2Hex(ByVal DecNum As Integer) As String
         Dim i As Integer
-        Dim j As Integer
         Dim Sum As Integer
         Dim k As String
         Dim spaces As Integer
         Dim temp(,) As String
-        Dim temp1 As String
 
         If DecNum = 0 Then Return "0"
         spaces = CInt(Math.Log(DecNum) / Math.Log(16) + 1)
         ReDim temp(spaces, 2)
         temp(0, 1) = DecNum
-        i = 1
         k = ""
         For i = 1 To UBound(temp)
             temp(i, 1) = CStr(CInt(temp(i - 1, 1)) \ 16)
@@ -455,8 +451,7 @@ Partial Public Class Form1
 
             k &= temp(i, 2)
         Next
-        temp1 = StrReverse(k)
-        Dec2Hex = temp1.TrimStart("0"c)
+        Dec2Hex = StrReverse(k).TrimStart("0"c)
     End Function
     Private Sub nahledButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nahledButton.Click, nahled.Click
 
@@ -573,7 +568,7 @@ Partial Public Class Form1
     Private Sub ZapsatXMLJednohoSouboru(ByRef xmltw As XmlTextWriter, ByVal fn As String)
         Dim exif As New ExifReader.ExifReader
         Dim bm As New Bitmap(fn)
-        Dim exifZaznamy As New ArrayList
+        Dim exifZaznamy As ArrayList
 
         Dim o As ExifReader.ExifReader.EXIFzaznam
 
@@ -766,8 +761,7 @@ Partial Public Class Form1
     ''' same tag acts on the result of an earlier one.
     ''' </summary>
     Private Function ZapsatZmeny(ByRef bmp As Bitmap) As ArrayList
-        Dim EXIFnazvy As New ArrayList
-        EXIFnazvy = ExifReader.ExifReader.GetEXIFnames("")
+        Dim EXIFnazvy As ArrayList = ExifReader.ExifReader.GetEXIFnames("")
         Dim ZmenySeznam As New ArrayList
         For Each soupis As PopisZmen In funkce.SeznamZmen
             If soupis.StaraHodnota = String.Empty Then
@@ -824,7 +818,7 @@ Partial Public Class Form1
             Select Case typ
                 Case ExifReader.ExifReader.TagTypes.Undefined, ExifReader.ExifReader.TagTypes.String, ExifReader.ExifReader.TagTypes.Byte
                     ' Byte values are written from their text, as "2 2 0 0" for GPSVersionID.
-                    ExifReader.ExifReader.EXIFwrite(bmp, ID, CStr(nahradni_hodnota))
+                    ExifReader.ExifReader.EXIFwrite(bmp, ID, nahradni_hodnota)
                 Case ExifReader.ExifReader.TagTypes.Short
                     ' Non-numeric text makes CInt throw, which is logged as an error for this tag.
                     ExifReader.ExifReader.EXIFwrite(bmp, ID, CInt(nahradni_hodnota))
@@ -930,10 +924,10 @@ Partial Public Class Form1
         Try
             ' Old value, tag, type and name are read before NacteniDat, which clears and refills
             ' ComboBox1.
-            Dim oldvalue As String = CType((Me.ComboBox1.SelectedItem), ListBoxItem_ext).EXIFHodnota
-            Dim tag As Integer = CType((Me.ComboBox1.SelectedItem), ListBoxItem_ext).EXIFtag
-            Dim typ As Short = CType((Me.ComboBox1.SelectedItem), ListBoxItem_ext).EXIFtyp
-            Dim nazev As String = CType((Me.ComboBox1.SelectedItem), ListBoxItem_ext).Text
+            Dim oldvalue As String = CType(Me.ComboBox1.SelectedItem, ListBoxItem_ext).EXIFHodnota
+            Dim tag As Integer = CType(Me.ComboBox1.SelectedItem, ListBoxItem_ext).EXIFtag
+            Dim typ As Short = CType(Me.ComboBox1.SelectedItem, ListBoxItem_ext).EXIFtyp
+            Dim nazev As String = CType(Me.ComboBox1.SelectedItem, ListBoxItem_ext).Text
 
             ' The tag is removed from the in-memory bitmap only. Because bm stays set, the reload
             ' below lists the tags without it, while the file on disk is unchanged until the queue
@@ -1112,7 +1106,7 @@ Partial Public Class Form1
     Private Sub ImportEXIF()
         Dim ief As New ImportExifTagu
         Dim Soubory As New ArrayList
-        Dim SouboryVybrane As New ArrayList
+        Dim SouboryVybrane As ArrayList
         Dim e As ExifReader.ExifReader.EXIFzaznam
         If filelist.SelectedItem Is Nothing Then Exit Sub
 

@@ -287,68 +287,64 @@ Partial Public Class OpenAdvancedFeatures
         Dim txt() As String
         Dim datum_uprava As String
 
-        Try
-            If Not hodnota.StartsWith("<<$") Then Return hodnota
+        If Not hodnota.StartsWith("<<$") Then Return hodnota
 
-            'nacteni puvodni hodnoty
-            puvodniHodnota = ExifReader.ExifReader.EXIFread(bm, z.Tag, "")
+        'nacteni puvodni hodnoty
+        puvodniHodnota = ExifReader.ExifReader.EXIFread(bm, z.Tag, "")
 
-            If hodnota.Contains("$SAA") Then
-                s = z.NovaHodnota.IndexOf("<<") + 2
-                e = z.NovaHodnota.IndexOf(">>")
-                txt = z.NovaHodnota.Substring(s, e - s).Split(";")
-                hodnota = puvodniHodnota & PoleZpet(txt(2))
-            End If
-            If hodnota.Contains("$SAB") Then
-                s = z.NovaHodnota.IndexOf("<<") + 2
-                e = z.NovaHodnota.IndexOf(">>")
-                txt = z.NovaHodnota.Substring(s, e - s).Split(";")
-                hodnota = PoleZpet(txt(2)) & puvodniHodnota
-            End If
-            If hodnota.Contains("$SR") Then
-                s = z.NovaHodnota.IndexOf("<<") + 2
-                e = z.NovaHodnota.IndexOf(">>")
-                txt = z.NovaHodnota.Substring(s, e - s).Split(";")
-                hodnota = puvodniHodnota.Replace(PoleZpet(txt(2)), PoleZpet(txt(3)))
-            End If
-            If hodnota.Contains("$SCU") Then
-                s = z.NovaHodnota.IndexOf("<<") + 2
-                e = z.NovaHodnota.IndexOf(">>")
-                txt = z.NovaHodnota.Substring(s, e - s).Split(";")
-                ' ToUpper and ToLower without arguments use the current culture.
-                hodnota = puvodniHodnota.ToUpper
-            End If
-            If hodnota.Contains("$SCL") Then
-                s = z.NovaHodnota.IndexOf("<<") + 2
-                e = z.NovaHodnota.IndexOf(">>")
-                txt = z.NovaHodnota.Substring(s, e - s).Split(";")
-                hodnota = puvodniHodnota.ToLower
-            End If
+        If hodnota.Contains("$SAA") Then
+            s = z.NovaHodnota.IndexOf("<<") + 2
+            e = z.NovaHodnota.IndexOf(">>")
+            txt = z.NovaHodnota.Substring(s, e - s).Split(";")
+            hodnota = puvodniHodnota & PoleZpet(txt(2))
+        End If
+        If hodnota.Contains("$SAB") Then
+            s = z.NovaHodnota.IndexOf("<<") + 2
+            e = z.NovaHodnota.IndexOf(">>")
+            txt = z.NovaHodnota.Substring(s, e - s).Split(";")
+            hodnota = PoleZpet(txt(2)) & puvodniHodnota
+        End If
+        If hodnota.Contains("$SR") Then
+            s = z.NovaHodnota.IndexOf("<<") + 2
+            e = z.NovaHodnota.IndexOf(">>")
+            txt = z.NovaHodnota.Substring(s, e - s).Split(";")
+            hodnota = puvodniHodnota.Replace(PoleZpet(txt(2)), PoleZpet(txt(3)))
+        End If
+        If hodnota.Contains("$SCU") Then
+            s = z.NovaHodnota.IndexOf("<<") + 2
+            e = z.NovaHodnota.IndexOf(">>")
+            txt = z.NovaHodnota.Substring(s, e - s).Split(";")
+            ' ToUpper and ToLower without arguments use the current culture.
+            hodnota = puvodniHodnota.ToUpper
+        End If
+        If hodnota.Contains("$SCL") Then
+            s = z.NovaHodnota.IndexOf("<<") + 2
+            e = z.NovaHodnota.IndexOf(">>")
+            txt = z.NovaHodnota.Substring(s, e - s).Split(";")
+            hodnota = puvodniHodnota.ToLower
+        End If
 
-            If hodnota.Contains("$DA") Then
-                s = z.NovaHodnota.IndexOf("<<") + 2
-                e = z.NovaHodnota.IndexOf(">>")
-                txt = z.NovaHodnota.Substring(s, e - s).Split(";")
-                datum_uprava = txt(2).Trim(Chr(34))
-                datum_puvodniHodnota = Date.ParseExact(puvodniHodnota, "yyyy:MM:dd HH:mm:ss", System.Globalization.DateTimeFormatInfo.InvariantInfo)
-                ' Parts are added years first, then months, then days. AddMonths clamps the day,
-                ' so 2020:01:31 with 0y1M1d becomes 2020:02:29 and then 2020:03:01.
-                hodnota = datum_puvodniHodnota.AddYears(CisloMezi(datum_uprava, "", "y")).AddMonths(CisloMezi(datum_uprava, "y", "M")).AddDays(CisloMezi(datum_uprava, "M", "d")).AddHours(CisloMezi(datum_uprava, "d", "h")).AddMinutes(CisloMezi(datum_uprava, "h", "m")).AddSeconds(CisloMezi(datum_uprava, "m", "s")).ToString("yyyy:MM:dd HH:mm:ss")
-            End If
-            If hodnota.Contains("$DS") Then
-                s = z.NovaHodnota.IndexOf("<<") + 2
-                e = z.NovaHodnota.IndexOf(">>")
-                txt = z.NovaHodnota.Substring(s, e - s).Split(";")
-                datum_uprava = txt(2).Trim(Chr(34))
-                datum_puvodniHodnota = Date.ParseExact(puvodniHodnota, "yyyy:MM:dd HH:mm:ss", System.Globalization.DateTimeFormatInfo.InvariantInfo)
-                ' Subtraction runs in the same order, so it does not always undo the matching
-                ' addition.
-                hodnota = datum_puvodniHodnota.AddYears(-CisloMezi(datum_uprava, "", "y")).AddMonths(-CisloMezi(datum_uprava, "y", "M")).AddDays(-CisloMezi(datum_uprava, "M", "d")).AddHours(-CisloMezi(datum_uprava, "d", "h")).AddMinutes(-CisloMezi(datum_uprava, "h", "m")).AddSeconds(-CisloMezi(datum_uprava, "m", "s")).ToString("yyyy:MM:dd HH:mm:ss")
-            End If
+        If hodnota.Contains("$DA") Then
+            s = z.NovaHodnota.IndexOf("<<") + 2
+            e = z.NovaHodnota.IndexOf(">>")
+            txt = z.NovaHodnota.Substring(s, e - s).Split(";")
+            datum_uprava = txt(2).Trim(Chr(34))
+            datum_puvodniHodnota = Date.ParseExact(puvodniHodnota, "yyyy:MM:dd HH:mm:ss", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+            ' Parts are added years first, then months, then days. AddMonths clamps the day,
+            ' so 2020:01:31 with 0y1M1d becomes 2020:02:29 and then 2020:03:01.
+            hodnota = datum_puvodniHodnota.AddYears(CisloMezi(datum_uprava, "", "y")).AddMonths(CisloMezi(datum_uprava, "y", "M")).AddDays(CisloMezi(datum_uprava, "M", "d")).AddHours(CisloMezi(datum_uprava, "d", "h")).AddMinutes(CisloMezi(datum_uprava, "h", "m")).AddSeconds(CisloMezi(datum_uprava, "m", "s")).ToString("yyyy:MM:dd HH:mm:ss")
+        End If
+        If hodnota.Contains("$DS") Then
+            s = z.NovaHodnota.IndexOf("<<") + 2
+            e = z.NovaHodnota.IndexOf(">>")
+            txt = z.NovaHodnota.Substring(s, e - s).Split(";")
+            datum_uprava = txt(2).Trim(Chr(34))
+            datum_puvodniHodnota = Date.ParseExact(puvodniHodnota, "yyyy:MM:dd HH:mm:ss", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+            ' Subtraction runs in the same order, so it does not always undo the matching
+            ' addition.
+            hodnota = datum_puvodniHodnota.AddYears(-CisloMezi(datum_uprava, "", "y")).AddMonths(-CisloMezi(datum_uprava, "y", "M")).AddDays(-CisloMezi(datum_uprava, "M", "d")).AddHours(-CisloMezi(datum_uprava, "d", "h")).AddMinutes(-CisloMezi(datum_uprava, "h", "m")).AddSeconds(-CisloMezi(datum_uprava, "m", "s")).ToString("yyyy:MM:dd HH:mm:ss")
+        End If
 
-        Catch ex As Exception
-            Throw
-        End Try
         Return hodnota
     End Function
 #End Region

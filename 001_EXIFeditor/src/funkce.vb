@@ -5,7 +5,7 @@ Public Module funkce
     Public VybranaFotka As String = "" ' Nazev fotka, ktera je aktulne vybrana
 
     Public Sub MsgRead(Optional ByVal TwoLetterISOLanguageName As String = "") ' nacte zpravy a nastavi Hashtable - pokud chybi parametr, pouzije akt OS
-        If TwoLetterISOLanguageName = "" Then TwoLetterISOLanguageName = Globalization.CultureInfo.CurrentCulture.TwoLetterISOLanguageName.ToString
+        If TwoLetterISOLanguageName = "" Then TwoLetterISOLanguageName = Globalization.CultureInfo.CurrentCulture.TwoLetterISOLanguageName
 
         ' nacte zpravy a sestavi hashtable
         Dim ds As New DataSet

@@ -6,8 +6,7 @@ Imports EXIFeditor.EXIFeditor
 Module EXIFMakeChanges
 
     Public Function ZapsatZmeny(ByRef bmp As Bitmap) As String
-        Dim ExifNazvy As New ArrayList
-        ExifNazvy = ExifReader.ExifReader.GetEXIFnames("")
+        Dim ExifNazvy As ArrayList = ExifReader.ExifReader.GetEXIFnames("")
         Dim vysledek As String = ""
         Dim chyby As String = ""
         Dim Zmena As PopisZmen

@@ -123,7 +123,7 @@ Module Module1
 
     Private Function GetSoap() As ArrayList
 
-        Dim seznam As ArrayList = New ArrayList
+        Dim seznam As ArrayList
         Dim formatter As New SoapFormatter With {.Binder = New SeznamZmenBinder}
 
         Dim inf As Stream = Nothing
