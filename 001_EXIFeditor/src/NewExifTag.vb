@@ -67,14 +67,14 @@ Public Class NewExifTag
             Case Else
                 TextBox2.Text = (DirectCast(FlatComboBox1.SelectedItem, ExifReader.ExifReader.EXIFnamesClass).IDtag)
         End Select
-        Dim TypeLong As Integer
-        TypeLong = ExifReader.ExifReader.EXIFtype(Nothing, DirectCast(FlatComboBox1.SelectedItem, ExifReader.ExifReader.EXIFnamesClass).IDtag)
-        TextBox3.Text = TypeLong
-        TextBox4.Text = ExifReader.ExifReader.EXIFTypeToString(TypeLong, False)
-        ToolTip1.SetToolTip(TextBox1, ExifReader.ExifReader.EXIFTypeToString(TypeLong, True))
+        Dim typ As Integer
+        typ = ExifReader.ExifReader.EXIFtype(Nothing, DirectCast(FlatComboBox1.SelectedItem, ExifReader.ExifReader.EXIFnamesClass).IDtag)
+        TextBox3.Text = typ
+        TextBox4.Text = ExifReader.ExifReader.EXIFTypeToString(typ, False)
+        ToolTip1.SetToolTip(TextBox1, ExifReader.ExifReader.EXIFTypeToString(typ, True))
         ' An undefined type blocks OK unless AllowUNDEFINED is set. This is recomputed on every tag or
         ' base change.
-        If TypeLong = ExifReader.ExifReader.TagTypes.Undefined And Not AllowUNDEFINED Then
+        If typ = ExifReader.ExifReader.TagTypes.Undefined And Not AllowUNDEFINED Then
             GlassButton1.Enabled = False
         Else
             GlassButton1.Enabled = True
