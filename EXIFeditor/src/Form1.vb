@@ -330,7 +330,6 @@ Partial Public Class Form1
 
 
         Dim t As New ExifReader.ExifReader
-        Dim pictureFileStream As IO.Stream = New FileStream(s, FileMode.Open, FileAccess.Read, FileShare.Read)
         ' bm is reused when already set. Callers that need the file re-read dispose and clear bm
         ' first. FsButton6_Click does not, so the list reflects its in-memory removal.
         ' It is loaded from the file name: GDI+ under Mono reads no EXIF tags from a stream.
@@ -344,7 +343,6 @@ Partial Public Class Form1
         If Me.nahled.Image Is Nothing Then
             Me.nahled.Image = bm
         End If
-        pictureFileStream.Close()
         For Each o As ExifReader.ExifReader.EXIFzaznam In Me.EXIFdata
             Me.ComboBox1.Items.Add(New ListBoxItem_ext(o.Nazev, o.Tag, o.Value, o.Typ))
         Next
@@ -599,12 +597,12 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Form1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
         Dim soubor As String
-        Dim podsoubor As String
+        Dim pripona As String
 
         For Each soubor In CType(e.Data.GetData(DataFormats.FileDrop), IEnumerable)
-            podsoubor = IO.Path.GetExtension(soubor).ToUpper
+            pripona = IO.Path.GetExtension(soubor).ToUpper
 
-            If podsoubor = ".JPG" Or podsoubor = ".JPEG" Then
+            If pripona = ".JPG" Or pripona = ".JPEG" Then
 
                 If Not ExistujeVSeznamu(soubor) Then
                     filelist.Items.Add(New ComboboxItem_ex(IO.Path.GetFileName(soubor), soubor))
